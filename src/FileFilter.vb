@@ -1,0 +1,88 @@
+Public Class FileFilter
+    Private specificPatternList As String 'ファイル名パターン
+    Private fileNamePatternList() As String
+
+    Private enableDateType As FileFilterDateType
+    Private enableStartDate As DateTime
+    Private enableEndDate As DateTime
+    'フィルタが設定されているか
+    Public Function isEnable() As Boolean
+        ' Comparing a String with Nothing in VB treats Nothing as "", so an empty pattern string
+        ' also counts as no pattern.
+        If (specificPatternList <> Nothing) OrElse (enableDateType <> FileFilterDateType.NONE) Then
+            Return True
+        End If
+        Return False
+    End Function
+    'ファイル名パターンがあるか
+    Public Function isSpecificFileNamePattern() As Boolean
+        If specificPatternList = Nothing Then
+            Return False
+        End If
+        Return True
+    End Function
+    'フィルタする日付があるか
+    Public Function isSpecificDate() As Boolean
+        If enableDateType = FileFilterDateType.NONE Then
+            Return False
+        End If
+        Return True
+    End Function
+    'ファイル名パターンの数を返す
+    Public Function getFileNamePatternCount() As Integer
+        Return fileNamePatternList.Length
+    End Function
+    'ファイル名パターンを返す
+    Public Function getFileNamePattern(ByVal index As Integer) As String
+        Return fileNamePatternList(index)
+    End Function
+    'ファイルがフィルタで表示対象になるか調べる
+    Public Function isTargetFile(ByVal fileInfo As System.IO.FileInfo) As Boolean
+        'フィルタの日付が設定されなければtrue
+        If enableDateType = FileFilterDateType.NONE Then
+            ' Only the date decides here; file name patterns are not checked.
+            Return True
+        End If
+        'フィルタ日付比較
+        If enableDateType = FileFilterDateType.CREATE Then
+            ' Both bounds are inclusive and compare the full time of day, so an end date at
+            ' midnight admits nothing later that day.
+            If (enableStartDate <= fileInfo.CreationTime) AndAlso (fileInfo.CreationTime <= enableEndDate) Then
+                Return True
+            Else
+                Return False
+            End If
+        Else
+            If (enableStartDate <= fileInfo.LastWriteTime) AndAlso (fileInfo.LastWriteTime <= enableEndDate) Then
+                Return True
+            Else
+                Return False
+            End If
+        End If
+    End Function
+    Public Function getFileNamePatternList() As String
+        Dim ret As String
+        If fileNamePatternList.Length > 0 Then
+            ret = fileNamePatternList(0)
+            For i = 1 To fileNamePatternList.Length - 1
+                ' Example: {"*.txt", "*.log"} becomes "*.txt|*.log".
+                ret &= "|" & fileNamePatternList(i)
+            Next
+        Else
+            ret = ""
+        End If
+        Return ret
+    End Function
+    Public Function getEnableDate() As String
+        Dim head As String
+        If enableDateType = FileFilterDateType.CREATE Then
+            head = "作成日付が"
+        ElseIf enableDateType = FileFilterDateType.UPDATE Then
+            head = "更新日付が"
+        Else
+            Return ""
+        End If
+        ' The "/" in this format is replaced by the current culture's date separator.
+        Return head & enableStartDate.ToString("yyyy/MM/dd") & "から" & enableEndDate.ToString("yyyy/MM/dd") & "まで"
+    End Function
+End Class
