@@ -5,6 +5,22 @@ Public Class FileFilter
     Private enableDateType As FileFilterDateType
     Private enableStartDate As DateTime
     Private enableEndDate As DateTime
+
+    Public Sub New(ByVal patterns As String, ByVal dateType As FileFilterDateType, ByVal startDate As DateTime, ByVal endDate As DateTime)
+        specificPatternList = patterns
+        Dim nameList As New List(Of String)
+        If patterns IsNot Nothing Then
+            For Each pattern As String In patterns.Split("|"c)
+                If pattern.Trim.Length > 0 Then nameList.Add(pattern.Trim)
+            Next
+        End If
+        ' "*.*" would drop names without a dot, so "*" lists every file.
+        If nameList.Count = 0 Then nameList.Add("*")
+        fileNamePatternList = nameList.ToArray()
+        enableDateType = dateType
+        enableStartDate = startDate
+        enableEndDate = endDate
+    End Sub
     'フィルタが設定されているか
     Public Function isEnable() As Boolean
         ' Comparing a String with Nothing in VB treats Nothing as "", so an empty pattern string
@@ -86,3 +102,9 @@ Public Class FileFilter
         Return head & enableStartDate.ToString("yyyy/MM/dd") & "から" & enableEndDate.ToString("yyyy/MM/dd") & "まで"
     End Function
 End Class
+
+Public Enum FileFilterDateType
+    NONE = 0
+    CREATE = 1
+    UPDATE = 2
+End Enum

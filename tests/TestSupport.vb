@@ -1,0 +1,36 @@
+Imports System.IO
+Imports System.Text
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Shared steps of the tests: scratch folders, default settings and a listing made the way FormMain makes it.</summary>
+Friend Module TestSupport
+    Friend ReadOnly ShiftJis As Encoding = Encoding.GetEncoding("Shift-JIS")
+
+    Friend Function NewFolder(ByVal ParamArray files() As String) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "wt" & Guid.NewGuid().ToString("N").Substring(0, 8), "target")
+        Directory.CreateDirectory(folder)
+        For Each name As String In files
+            Dim filePath As String = Path.Combine(folder, name)
+            Directory.CreateDirectory(Path.GetDirectoryName(filePath))
+            File.WriteAllText(filePath, name)
+            File.SetLastWriteTime(filePath, New DateTime(2020, 1, 2, 3, 4, 5))
+        Next
+        Return folder
+    End Function
+
+    Friend Sub ResetSettings()
+        My.Settings.Reset()
+    End Sub
+
+    Friend Function MakeList(ByVal folder As String, Optional ByVal filter As FileFilter = Nothing) As String()
+        If filter Is Nothing Then filter = New FileFilter(Nothing, FileFilterDateType.NONE, DateTime.MinValue, DateTime.MinValue)
+        Dim output As String = Path.Combine(Path.GetDirectoryName(folder), "list.txt")
+        Using files As New TargetFileList(folder, filter)
+            files.getFileListInfo(Nothing)
+            files.getHash(Nothing)
+            files.putFileList("2026/12/15 10:20:30", output)
+        End Using
+        Return File.ReadAllLines(output, ShiftJis)
+    End Function
+End Module
