@@ -5,7 +5,7 @@ Public Class SettingsTests
     ''' <summary>The next start reads the user.config file, so the saved file must hold every value, defaults included.</summary>
     <Fact>
     Public Sub SavedFileHoldsChangedAndDefaultValues()
-        Dim folder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local/share")
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local/share")).FullName
         For Each oldFile As String In Directory.GetFiles(folder, "user.config", SearchOption.AllDirectories)
             File.Delete(oldFile)
         Next

@@ -1,5 +1,7 @@
 Imports System.IO
 Imports System.Text
+Imports System.ComponentModel
+Imports System.Configuration
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -19,8 +21,24 @@ Friend Module TestSupport
         Return folder
     End Function
 
+    ''' <summary>Runs the built program in workFolder with HOME and the temp folder at scratch, and returns its exit code.</summary>
+    Friend Function RunProgram(ByVal workFolder As String, ByVal scratch As String, ByVal ParamArray args() As String) As Integer
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WinTreeNET.exe") & """ " & String.Join(" ", args))
+        start.WorkingDirectory = workFolder
+        start.UseShellExecute = False
+        start.EnvironmentVariables("HOME") = scratch
+        start.EnvironmentVariables("TMPDIR") = scratch
+        Using program As Process = Process.Start(start)
+            program.WaitForExit()
+            Return program.ExitCode
+        End Using
+    End Function
+
+    ''' <summary>Puts every setting back to its default in memory, whatever other tests saved.</summary>
     Friend Sub ResetSettings()
-        My.Settings.Reset()
+        For Each setting As SettingsProperty In My.Settings.Properties
+            My.Settings(setting.Name) = TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
     End Sub
 
     Friend Function MakeList(ByVal folder As String, Optional ByVal filter As FileFilter = Nothing) As String()
