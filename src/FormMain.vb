@@ -94,7 +94,7 @@ Public Class FormMain
         Me.ToolTipFilter.InitialDelay = 0
 
         ' HTML output is turned off when its style template under basehtml is missing.
-        If My.Settings.ListOutputHtml AndAlso Not File.Exists(My.Application.Info.DirectoryPath & "\basehtml\" & My.Settings.ListOutputHtmlStyle) Then
+        If My.Settings.ListOutputHtml AndAlso Not File.Exists(My.Application.Info.DirectoryPath & ListFormat.HTML_BASEFILES_DIR & My.Settings.ListOutputHtmlStyle) Then
             My.Settings.ListOutputHtml = False
         End If
     End Sub
@@ -145,8 +145,8 @@ Public Class FormMain
                 ' The newest older version is copied beside the current version so that
                 ' My.Settings.Upgrade, which looks there, can find it. The copy is then queued for
                 ' deletion.
-                My.Computer.FileSystem.CopyDirectory(prev_folder, current_folder & "\" & prev_latest_ver, True)
-                delete_dir_list.Add(current_folder & "\" & prev_latest_ver)
+                My.Computer.FileSystem.CopyDirectory(prev_folder, current_folder & Path.DirectorySeparatorChar & prev_latest_ver, True)
+                delete_dir_list.Add(current_folder & Path.DirectorySeparatorChar & prev_latest_ver)
 
                 My.Settings.Upgrade()
 
@@ -618,9 +618,9 @@ Public Class FormMain
             Else
                 If isAutoOutputFolder Then
                     AutoOutputFolder = My.Application.CommandLineArgs(i)
-                    ' The trailing backslash lets autoProc append the file name directly.
-                    If Not AutoOutputFolder.EndsWith("\") Then
-                        AutoOutputFolder &= "\"
+                    ' The trailing separator lets autoProc append the file name directly.
+                    If Not AutoOutputFolder.EndsWith(Path.DirectorySeparatorChar) Then
+                        AutoOutputFolder &= Path.DirectorySeparatorChar
                     End If
                     isAutoOutputFolder = False
                 ElseIf isAutoFileFilter Then
@@ -904,7 +904,7 @@ Public Class FormMain
     Private Sub putDebugLog(ByVal errorInfo As String)
         Dim aimeEncording As Encoding = Encoding.GetEncoding("Shift-JIS")
         Dim logFolder As String = System.IO.Path.GetTempPath()
-        If Not logFolder.EndsWith("\") Then logFolder &= "\"
+        If Not logFolder.EndsWith(Path.DirectorySeparatorChar) Then logFolder &= Path.DirectorySeparatorChar
         logFolder &= My.Application.Info.Title
         If Not Directory.Exists(logFolder) Then
             Try
@@ -914,7 +914,7 @@ Public Class FormMain
             End Try
         End If
 
-        Dim loggFile As String = logFolder & "\" & System.DateTime.Now.ToString("yyyyMMdd") & ".error.log"
+        Dim loggFile As String = logFolder & Path.DirectorySeparatorChar & System.DateTime.Now.ToString("yyyyMMdd") & ".error.log"
         Dim sw As System.IO.StreamWriter = Nothing
         Dim deleteFile As Boolean = False
 

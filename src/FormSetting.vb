@@ -120,7 +120,7 @@ Public Class FormSetting
         Try
             ' Templates are the *.html files in basehtml beside the executable. A missing folder
             ' or an empty one disables HTML output.
-            Me.htmlBaseFiles = System.IO.Directory.GetFiles(My.Application.Info.DirectoryPath & "\basehtml\", "*.html")
+            Me.htmlBaseFiles = System.IO.Directory.GetFiles(My.Application.Info.DirectoryPath & ListFormat.HTML_BASEFILES_DIR, "*.html")
             If Me.htmlBaseFiles.Length > 0 Then
                 Dim selectedIndex As Integer = 0
                 For i As Integer = 0 To Me.htmlBaseFiles.Length - 1

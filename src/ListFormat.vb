@@ -50,7 +50,7 @@ Public Class ListFormat
     Public Const TREE_TIP As String = "T"
 
 
-    Public Const HTML_BASEFILES_DIR As String = "\basehtml\"
+    Public Shared ReadOnly HTML_BASEFILES_DIR As String = Path.DirectorySeparatorChar & "basehtml" & Path.DirectorySeparatorChar
     Private Const HTML_MYBODY_KEY As String = "<!-- WinTree.NET Body -->"
     Private Const HTML_MYPREBODY_KEY As String = "<!-- WinTree.NET PreBody -->"
 
@@ -82,9 +82,9 @@ Public Class ListFormat
         Dim myEncodeName As String = "Shift-JIS"
 
         ' Relative paths start at the target folder's own name. For example, "C:\work\src" gives 7
-        ' + 1 = 8, so "C:\work\src\a.txt" becomes "src\a.txt". With no backslash the index is 0
+        ' + 1 = 8, so "C:\work\src\a.txt" becomes "src\a.txt". With no separator the index is 0
         ' and the whole path is kept.
-        relativePathStartIndex = targetFolder.LastIndexOf("\") + 1
+        relativePathStartIndex = targetFolder.LastIndexOf(Path.DirectorySeparatorChar) + 1
         ' Every column width in this class is counted in Shift-JIS bytes, even when the output
         ' file uses another charset. Full-width characters count as 2 and ASCII as 1.
         enc = Encoding.GetEncoding("Shift-JIS")
