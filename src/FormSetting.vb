@@ -551,14 +551,10 @@ Public Class FormSetting
             shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル名コピー (WinTree.NET).lnk")
             Dim shortcutExists As Boolean = System.IO.File.Exists(shortcutPath)
             If Me.CheckBoxTab5EnableFileNameCopy.Checked AndAlso Not shortcutExists Then
-                Const CLSID_ShellLink As String = _
- "72C24DD5-D70A-438B-8A42-98424B88AFB8"
                 ' シェルオブジェクトを作り、IWshShellインターフェースを得る
-                Dim t As Type = Type.GetTypeFromCLSID _
-                    (New Guid(CLSID_ShellLink))
                 ' Created only on this path, so shell and link stay Nothing when the shortcut is
                 ' deleted or left alone.
-                shell = DirectCast(Activator.CreateInstance(t),  _
+                shell = DirectCast(CreateObject("WScript.Shell"),  _
                     IWshRuntimeLibrary.WshShell)
 
                 ' ショートカット作成
@@ -589,13 +585,13 @@ Public Class FormSetting
             If Not (link Is Nothing) Then
                 ' Released in Finally so the COM objects are freed even when creating the shortcut
                 ' throws.
-                Marshal.FinalReleaseComObject(link)
+                If Marshal.IsComObject(link) Then Marshal.FinalReleaseComObject(link)
                 ' Reset to Nothing because the next block reuses these variables. Without this,
                 ' that block's Finally would release the same objects a second time.
                 link = Nothing
             End If
             If Not (shell Is Nothing) Then
-                Marshal.FinalReleaseComObject(shell)
+                If Marshal.IsComObject(shell) Then Marshal.FinalReleaseComObject(shell)
                 shell = Nothing
             End If
         End Try
@@ -603,12 +599,8 @@ Public Class FormSetting
             shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル一覧 (WinTree.NET).lnk")
             Dim shortcutExists As Boolean = System.IO.File.Exists(shortcutPath)
             If Me.CheckBoxTab5EnableSendTo.Checked AndAlso Not shortcutExists Then
-                Const CLSID_ShellLink As String = _
- "72C24DD5-D70A-438B-8A42-98424B88AFB8"
                 ' シェルオブジェクトを作り、IWshShellインターフェースを得る
-                Dim t As Type = Type.GetTypeFromCLSID _
-                    (New Guid(CLSID_ShellLink))
-                shell = DirectCast(Activator.CreateInstance(t),  _
+                shell = DirectCast(CreateObject("WScript.Shell"),  _
                     IWshRuntimeLibrary.WshShell)
 
                 ' ショートカット作成
@@ -633,11 +625,11 @@ Public Class FormSetting
         Finally
             ' 使用後のオブジェクトは、解放する
             If Not (link Is Nothing) Then
-                Marshal.FinalReleaseComObject(link)
+                If Marshal.IsComObject(link) Then Marshal.FinalReleaseComObject(link)
                 link = Nothing
             End If
             If Not (shell Is Nothing) Then
-                Marshal.FinalReleaseComObject(shell)
+                If Marshal.IsComObject(shell) Then Marshal.FinalReleaseComObject(shell)
                 shell = Nothing
             End If
         End Try

@@ -58,13 +58,12 @@ Public Class TargetFolderInfo
 			' フォルダーの画面表示用の処理
 			If My.Settings.ListItemDimension = True Then
 				Try
-					Dim clsid As System.Guid = New Guid("13709620-C279-11CE-A49E-444553540000")
 
-					myShell = DirectCast(System.Activator.CreateInstance(System.Type.GetTypeFromCLSID(clsid)), Shell32.Shell)
+					myShell = DirectCast(CreateObject("Shell.Application"), Shell32.Shell)
 					myFolder = myShell.NameSpace(targetFolder)
 
 				Catch ex As Exception
-					' ごく少数だけど Activator.CreateInstance のところで例外が発生することがある
+					' ごく少数だけど CreateObject のところで例外が発生することがある
 				End Try
 			End If
 

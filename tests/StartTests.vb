@@ -24,7 +24,7 @@ Public Class StartTests
         Using form As New FormMain()
             form.Show()
             Assert.Equal(folder, form.TextBoxTargetFolder.Text)
-            Assert.Equal(New System.Drawing.Point(40, 50), form.DesktopLocation)
+            Assert.Equal(New Point(40, 50), form.DesktopLocation)
             Assert.True(form.PanelFileFilter.Visible)
             form.Close()
         End Using

@@ -51,4 +51,17 @@ Friend Module TestSupport
         End Using
         Return File.ReadAllLines(output, ShiftJis)
     End Function
+
+    ''' <summary>Shows form as a modal dialog and runs action on it from a timer inside its message loop; the action must close it.</summary>
+    Friend Function ShowModal(Of T As Form)(ByVal form As T, ByVal action As Action(Of T)) As DialogResult
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   action(form)
+                               End Sub
+        timer.Start()
+        Using form
+            Return form.ShowDialog()
+        End Using
+    End Function
 End Module
