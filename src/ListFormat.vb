@@ -565,7 +565,8 @@ Public Class ListFormat
             ' 通常ファイルの場合
             ' フォルダ名の表示用文字列の作成（名前のみ）
             childName = Path.GetFileName(listItemFullName)
-            If (My.Settings.ListOutputHtmlLinkAbsoluteURL = True) Then
+            ' A line that is no link, such as the style summary, has no path to cut.
+            If (My.Settings.ListOutputHtmlLinkAbsoluteURL = True OrElse isHtmlLink = False) Then
                 childNameOutPath = listItemFullName
             Else
                 childNameOutPath = listItemFullName.Substring(relativePathStartIndex)
