@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports System.ComponentModel
 Imports System.Configuration
+Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -50,6 +51,31 @@ Friend Module TestSupport
             files.putFileList("2026/12/15 10:20:30", output)
         End Using
         Return File.ReadAllLines(output, ShiftJis)
+    End Function
+
+    ''' <summary>
+    ''' Runs act while a timer answers the modal dialogs it opens: a message box is closed with its
+    ''' last button and its text recorded; the save dialog records the name it proposes and saves.
+    ''' </summary>
+    Friend Function AnswerDialogs(ByVal act As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       If message IsNot Nothing Then
+                                           seen.Add(CStr(message.GetValue(dialog)))
+                                           dialog.Controls.OfType(Of Button)().Last().PerformClick()
+                                       ElseIf dialog.Text = "Save As" Then
+                                           seen.Add(dialog.Controls.OfType(Of ComboBox)().Where(Function(box) box.GetType() Is GetType(ComboBox)).Last().Text)
+                                           dialog.Controls.OfType(Of Button)().First(Function(button) button.Text = "Save").PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        act()
+        timer.Stop()
+        Return seen
     End Function
 
     ''' <summary>Shows form as a modal dialog and runs action on it from a timer inside its message loop; the action must close it.</summary>
