@@ -1,5 +1,5 @@
 Imports System.IO
-Imports System.Text.RegularExpressions
+Imports System.Reflection
 
 Public Class CommandLineTests
     <Fact>
@@ -57,5 +57,52 @@ Public Class CommandLineTests
         Assert.Equal(30, logs.Length)
         Assert.Equal("20000102.error.log", Path.GetFileName(logs(0)))
         Assert.Contains("AUTO: 指定された出力フォルダが見つかりません。", File.ReadAllText(logs.Last(), ShiftJis))
+    End Sub
+    <Fact>
+    Public Sub OptionErrorIsLoggedAndOpensTheWindow()
+        Dim work As String = Path.GetDirectoryName(NewFolder())
+        Using program As Process = StartProgram(work, work, "/F", "*.txt", "target")
+            Assert.False(program.WaitForExit(5000))
+            program.Kill()
+        End Using
+        Dim log As String = File.ReadAllText(Directory.GetFiles(Path.Combine(work, "WinTree.NET")).Single(), ShiftJis)
+        Assert.Contains("AUTO: コマンドオプションの指定に誤りがあります。", log)
+    End Sub
+
+    ''' <summary>At the first start, older versions' settings folders under HOME are tidied and newer ones kept.</summary>
+    <Fact>
+    Public Sub FirstStartTidiesOlderSettingsFolders()
+        Dim work As String = Path.GetDirectoryName(NewFolder())
+        Dim share As String = Path.Combine(work, "home", ".local", "share")
+        Directory.CreateDirectory(Path.Combine(share, "WinTreeNET_old", "0.9.0.0"))
+        File.WriteAllText(Path.Combine(share, "WinTreeNET_old", "0.9.0.0", "user.config"), "<configuration />")
+        Directory.CreateDirectory(Path.Combine(share, "Newer", "2.0.0.0"))
+        Directory.CreateDirectory(Path.Combine(work, "out"))
+        Assert.Equal(0, RunProgram(work, Path.Combine(work, "home"), "/A", "out", "target"))
+        Assert.False(Directory.Exists(Path.Combine(share, "WinTreeNET_old")))
+        Assert.True(Directory.Exists(Path.Combine(share, "Newer", "2.0.0.0")))
+        Dim saved As String = Directory.GetFiles(share, "user.config", SearchOption.AllDirectories).Single()
+        Assert.Matches("name=""UpgradeRequired"" serializeAs=""String"">\s*<value>False</value>", File.ReadAllText(saved))
+    End Sub
+
+    Private Shared Function CopyNames(ByVal ParamArray targets() As String) As String
+        Using form As New FormMain()
+            Assert.Equal(0, GetType(FormMain).GetMethod("fileNameCopy", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {targets}))
+        End Using
+        Return Clipboard.GetText()
+    End Function
+
+    <Fact>
+    Public Sub FileNameCopyPutsSortedNamesOnClipboard()
+        ResetSettings()
+        Dim folder As String = NewFolder("b.txt", "a.txt", ".hidden", "sub/c.txt")
+        Dim other As String = Path.Combine(NewFolder("0.txt"), "0.txt")
+        Dim nl As String = Environment.NewLine
+        Assert.Equal("0.txt" & nl & "a.txt" & nl & "b.txt" & nl, CopyNames(folder, other, Path.Combine(folder, ".hidden")))
+        My.Settings.IncludeHidden = True
+        Assert.Equal(".hidden" & nl & ".hidden" & nl & "a.txt" & nl & "b.txt" & nl, CopyNames(folder, Path.Combine(folder, ".hidden")))
+        Dim empty As String = NewFolder()
+        Assert.Equal({"フォルダ内にファイルがありません。"}, AnswerDialogs(Sub() CopyNames(empty)))
+        Assert.False(Clipboard.ContainsText())
     End Sub
 End Class

@@ -60,4 +60,18 @@ Public Class MainWindowTests
         Assert.Contains("new.txt", list)
         Assert.DoesNotContain("old.txt", list)
     End Sub
+    <Fact>
+    Public Sub SettingsButtonShowsFilterPanelWhenEnabled()
+        ResetSettings()
+        Using form As New FormMain()
+            form.Show()
+            Dim height As Integer = form.ClientSize.Height
+            Answer(Of FormSetting)(Sub(dialog)
+                                       dialog.CheckBoxTab5EnableFileFilter.Checked = True
+                                       dialog.ButtonSave.PerformClick()
+                                   End Sub, Sub() form.ButtonSetting.PerformClick())
+            Assert.True(form.PanelFileFilter.Visible)
+            Assert.Equal(height + form.PanelFileFilter.Height, form.ClientSize.Height)
+        End Using
+    End Sub
 End Class

@@ -22,14 +22,18 @@ Friend Module TestSupport
         Return folder
     End Function
 
-    ''' <summary>Runs the built program in workFolder with HOME and the temp folder at scratch, and returns its exit code.</summary>
-    Friend Function RunProgram(ByVal workFolder As String, ByVal scratch As String, ByVal ParamArray args() As String) As Integer
+    ''' <summary>Starts the built program in workFolder with HOME and the temp folder at scratch.</summary>
+    Friend Function StartProgram(ByVal workFolder As String, ByVal scratch As String, ByVal ParamArray args() As String) As Process
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WinTreeNET.exe") & """ " & String.Join(" ", args))
         start.WorkingDirectory = workFolder
         start.UseShellExecute = False
         start.EnvironmentVariables("HOME") = scratch
         start.EnvironmentVariables("TMPDIR") = scratch
-        Using program As Process = Process.Start(start)
+        Return Process.Start(start)
+    End Function
+
+    Friend Function RunProgram(ByVal workFolder As String, ByVal scratch As String, ByVal ParamArray args() As String) As Integer
+        Using program As Process = StartProgram(workFolder, scratch, args)
             program.WaitForExit()
             Return program.ExitCode
         End Using
@@ -78,16 +82,26 @@ Friend Module TestSupport
         Return seen
     End Function
 
-    ''' <summary>Shows form as a modal dialog and runs action on it from a timer inside its message loop; the action must close it.</summary>
-    Friend Function ShowModal(Of T As Form)(ByVal form As T, ByVal action As Action(Of T)) As DialogResult
+    ''' <summary>Runs act; once a form of type T is open, a timer runs answer on it (answer must close it).</summary>
+    Friend Sub Answer(Of T As Form)(ByVal answer As Action(Of T), ByVal act As Action)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   timer.Stop()
-                                   action(form)
+                                   Dim open As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If open IsNot Nothing Then
+                                       timer.Stop()
+                                       answer(open)
+                                   End If
                                End Sub
         timer.Start()
+        act()
+    End Sub
+
+    ''' <summary>Shows form as a modal dialog and runs action on it from inside its message loop; the action must close it.</summary>
+    Friend Function ShowModal(Of T As Form)(ByVal form As T, ByVal action As Action(Of T)) As DialogResult
+        Dim result As DialogResult
         Using form
-            Return form.ShowDialog()
+            Answer(action, Sub() result = form.ShowDialog())
         End Using
+        Return result
     End Function
 End Module
