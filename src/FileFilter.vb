@@ -61,15 +61,14 @@ Public Class FileFilter
         End If
         'フィルタ日付比較
         If enableDateType = FileFilterDateType.CREATE Then
-            ' Both bounds are inclusive and compare the full time of day, so an end date at
-            ' midnight admits nothing later that day.
-            If (enableStartDate <= fileInfo.CreationTime) AndAlso (fileInfo.CreationTime <= enableEndDate) Then
+            ' Both bounds are inclusive and compare whole days; the time of day is left out.
+            If (enableStartDate.Date <= fileInfo.CreationTime.Date) AndAlso (fileInfo.CreationTime.Date <= enableEndDate.Date) Then
                 Return True
             Else
                 Return False
             End If
         Else
-            If (enableStartDate <= fileInfo.LastWriteTime) AndAlso (fileInfo.LastWriteTime <= enableEndDate) Then
+            If (enableStartDate.Date <= fileInfo.LastWriteTime.Date) AndAlso (fileInfo.LastWriteTime.Date <= enableEndDate.Date) Then
                 Return True
             Else
                 Return False

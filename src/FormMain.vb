@@ -296,7 +296,7 @@ Public Class FormMain
         If Not targetFolder.EndsWith(":\") Then 'Path.GetDirectoryName()対策
             If targetFolder.EndsWith(":") Then
                 targetFolder &= "\"
-            ElseIf targetFolder.EndsWith("\") Then
+            ElseIf targetFolder.EndsWith(Path.DirectorySeparatorChar) AndAlso Path.GetDirectoryName(targetFolder) IsNot Nothing Then
                 targetFolder = targetFolder.Remove(targetFolder.Length - 1)
             End If
         End If
@@ -682,7 +682,7 @@ Public Class FormMain
                 End If
                 If targetFolder.EndsWith(":") Then
                     targetFolder &= "\"
-                ElseIf targetFolder.EndsWith("\") Then
+                ElseIf targetFolder.EndsWith(Path.DirectorySeparatorChar) AndAlso Path.GetDirectoryName(targetFolder) IsNot Nothing Then
                     targetFolder = targetFolder.Remove(targetFolder.Length - 1)
                 End If
 

@@ -639,7 +639,7 @@ Public Class FormSetting
         My.Settings.ListFormatBorderHalfSpace = Me.BorderHalfSpace.Replace(" ", "&nbsp;")
         My.Settings.ListFormatBorderHalfBranch = Me.BorderHalfBranch.Replace(" ", "&nbsp;")
         My.Settings.ListFormatBorderHalfBorder = Me.BorderHalfBorder.Replace(" ", "&nbsp;")
-        My.Settings.ListFormatBorderHalfTip = Me.BorderHalfTip
+        My.Settings.ListFormatBorderHalfTip = Me.BorderHalfTip.Replace(" ", "&nbsp;")
         My.Settings.ListFormatBorderFullVertical = Me.BorderFullVertical.Replace(" ", "&nbsp;")
         My.Settings.ListFormatBorderFullSpace = Me.BorderFullSpace.Replace(" ", "&nbsp;")
         My.Settings.ListFormatBorderFullBranch = Me.BorderFullBranch.Replace(" ", "&nbsp;")

@@ -26,14 +26,19 @@ Public Class FileFilterTests
     End Sub
 
     <Fact>
-    Public Sub UpdateDateRangeKeepsOnlyFilesInside()
+    Public Sub UpdateDateRangeKeepsWholeFirstAndLastDaysOnly()
         ResetSettings()
-        Dim folder As String = NewFolder("old.txt", "new.txt")
-        File.SetLastWriteTime(Path.Combine(folder, "new.txt"), New DateTime(2024, 6, 1))
-        Dim filter As New FileFilter(Nothing, FileFilterDateType.UPDATE, New DateTime(2024, 1, 1), New DateTime(2024, 12, 31))
+        Dim folder As String = NewFolder("before.txt", "first.txt", "last.txt", "after.txt")
+        File.SetLastWriteTime(Path.Combine(folder, "before.txt"), New DateTime(2024, 1, 31, 23, 59, 0))
+        File.SetLastWriteTime(Path.Combine(folder, "first.txt"), New DateTime(2024, 2, 1, 8, 0, 0))
+        File.SetLastWriteTime(Path.Combine(folder, "last.txt"), New DateTime(2024, 2, 29, 18, 0, 0))
+        File.SetLastWriteTime(Path.Combine(folder, "after.txt"), New DateTime(2024, 3, 1, 0, 0, 0))
+        Dim filter As New FileFilter(Nothing, FileFilterDateType.UPDATE, New DateTime(2024, 2, 1, 12, 0, 0), New DateTime(2024, 2, 29, 12, 0, 0))
         Dim list As String = String.Join(vbLf, MakeList(folder, filter))
-        Assert.Contains("更新日付が2024/01/01から2024/12/31まで", list)
-        Assert.Contains("new.txt", list)
-        Assert.DoesNotContain("old.txt", list)
+        Assert.Contains("更新日付が2024/02/01から2024/02/29まで", list)
+        Assert.Contains("first.txt", list)
+        Assert.Contains("last.txt", list)
+        Assert.DoesNotContain("before.txt", list)
+        Assert.DoesNotContain("after.txt", list)
     End Sub
 End Class

@@ -21,6 +21,22 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub FolderTypedWithTrailingSeparatorNamesItsRootLine()
+        ResetSettings()
+        Dim folder As String = NewFolder("a.txt")
+        Using form As New FormMain()
+            form.Show()
+            form.TextBoxTargetFolder.Text = folder & Path.DirectorySeparatorChar
+            Assert.Equal({"targetのファイル一覧.txt"}, ClickRun(form))
+            My.Settings.ListOutputCsv = True
+            Assert.Equal({"targetのファイル一覧.csv"}, ClickRun(form))
+        End Using
+        Dim listed = Function(name As String) File.ReadAllLines(Path.Combine(Path.GetDirectoryName(folder), name), ShiftJis)(4)
+        Assert.StartsWith("target   ", listed("targetのファイル一覧.txt"))
+        Assert.Equal("target,,< Folder >,,," & folder, listed("targetのファイル一覧.csv"))
+    End Sub
+
+    <Fact>
     Public Sub FolderTextChecksWarnAndListNothing()
         ResetSettings()
         Dim folder As String = NewFolder("a.txt")

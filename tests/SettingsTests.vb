@@ -21,4 +21,16 @@ Public Class SettingsTests
         Assert.Equal("&nbsp;&nbsp;&nbsp;", value("ListFormatBorderFullSpace"))
         Assert.Equal("True", value("ListItemSize"))
     End Sub
+
+    <Fact>
+    Public Sub TreePiecesSavedByDialogReadBackWithTheirSpaces()
+        ResetSettings()
+        ShowModal(New FormSetting(), Sub(dialog)
+                                         dialog.RadioButtonTab3BorderHalf.Checked = True
+                                         dialog.ButtonSave.PerformClick()
+                                     End Sub)
+        My.Settings.Save()
+        My.Settings.Reload()
+        Assert.Equal("+- a.txt ", MakeList(NewFolder("a.txt"))(5).Substring(0, 9))
+    End Sub
 End Class
