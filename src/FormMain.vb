@@ -627,11 +627,10 @@ Public Class FormMain
                     AutoFileFilter = My.Application.CommandLineArgs(i)
                     isAutoFileFilter = False
                 ElseIf isAutoMaxFiles Then
-                    If Not IsNumeric(My.Application.CommandLineArgs(i)) Then
+                    If Not Int32.TryParse(My.Application.CommandLineArgs(i), AutoMaxFiles) Then
                         isOptionError = True
                         Exit For
                     End If
-                    AutoMaxFiles = Int32.Parse(My.Application.CommandLineArgs(i))
                     If AutoMaxFiles < 1 Then
                         isOptionError = True
                         Exit For

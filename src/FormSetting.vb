@@ -336,8 +336,7 @@ Public Class FormSetting
         '----- 「３．表示形式」の各タブを調整する -------------------------
         Dim maxColumn As Integer
         ' The box takes at most 3 characters. Zero, negatives and non-numbers are rejected.
-        If IsNumeric(Me.TextBoxTab3MaxColumn.Text) Then
-            maxColumn = Integer.Parse(Me.TextBoxTab3MaxColumn.Text)
+        If Integer.TryParse(Me.TextBoxTab3MaxColumn.Text, maxColumn) Then
             If maxColumn <= 0 Then
                 Me.TabControl1.SelectedTab = Me.TabPage3
                 Me.TextBoxTab3MaxColumn.Focus()
@@ -352,8 +351,7 @@ Public Class FormSetting
         End If
         Dim merginLine As Integer
         ' 0 margin lines is allowed; only negatives and non-numbers fail.
-        If IsNumeric(Me.TextBoxTab3Mergin.Text) Then
-            merginLine = Integer.Parse(Me.TextBoxTab3Mergin.Text)
+        If Integer.TryParse(Me.TextBoxTab3Mergin.Text, merginLine) Then
             If merginLine < 0 Then
                 Me.TabControl1.SelectedTab = Me.TabPage3
                 Me.TextBoxTab3Mergin.Focus()
@@ -367,8 +365,7 @@ Public Class FormSetting
             Exit Sub
         End If
         Dim fileSizeColumn As Integer
-        If IsNumeric(Me.TextBoxTab3SizeColumns.Text) Then
-            fileSizeColumn = Integer.Parse(Me.TextBoxTab3SizeColumns.Text)
+        If Integer.TryParse(Me.TextBoxTab3SizeColumns.Text, fileSizeColumn) Then
             ' The 8 to 99 range is enforced only for byte display. In compact mode the box is
             ' disabled, and an invalid value silently falls back to the saved one.
             If fileSizeColumn < 8 OrElse fileSizeColumn > 99 Then
@@ -462,10 +459,9 @@ Public Class FormSetting
         End If
 
         '----- 「５．その他」の各タブを調整する -------------------------
-        If IsNumeric(Me.TextBoxTab5HierarchyLimit.Text) Then
+        If Integer.TryParse(Me.TextBoxTab5HierarchyLimit.Text, hierarchyLimit) Then
             ' A typed value must be at least 1 when subfolders are scanned. Otherwise an invalid
             ' entry keeps the saved limit.
-            hierarchyLimit = Integer.Parse(Me.TextBoxTab5HierarchyLimit.Text)
             If hierarchyLimit < 1 Then
                 If Me.CheckBoxTab5CheckAllSubFolder.Checked Then
                     Me.TabControl1.SelectedTab = Me.TabPage5

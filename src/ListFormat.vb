@@ -415,7 +415,7 @@ Public Class ListFormat
             work1 = work1 & " " & currentDate
             ' Right-aligns the date line to the border width. If the text is already wider,
             ' PadLeft leaves it unchanged.
-            work1 = work1.PadLeft(byteSeparatorLen - enc.GetByteCount(work1) + work1.Length)
+            work1 = work1.PadLeft(Math.Max(0, byteSeparatorLen - enc.GetByteCount(work1) + work1.Length))
         End If
 
 
@@ -651,8 +651,18 @@ Public Class ListFormat
             childName = Path.GetFileName(listItemFullName)
         End If
 
-        myStream.WriteLine(parentName & "," & childName & listItemInfo & "," & listItemFullName)
+        myStream.WriteLine(getCsvField(parentName) & "," & getCsvField(childName) & listItemInfo & "," & getCsvField(listItemFullName))
     End Sub
+
+    ''' <summary>
+    ''' A cell holding a comma or a double quote is put in double quotes, with its quotes doubled.
+    ''' </summary>
+    Private Function getCsvField(ByVal value As String) As String
+        If (value.IndexOfAny(New Char() {","c, """"c}) >= 0) Then
+            Return """" & value.Replace("""", """""") & """"
+        End If
+        Return value
+    End Function
 
     ''' <summary>
     ''' Lists file names separated by ", ", several per line, wrapping within ListFormatMaxColumn
@@ -980,10 +990,10 @@ Public Class ListFormat
 
             substringLength = 0
             arrayLength = workString.Length
-            ' The summary is wrapped at the border width in bytes; at least one line is always
-            ' written.
+            ' The summary is wrapped at the border width in bytes, or left whole without a
+            ' border; at least one line is always written.
             Do
-                workString2 = substringB(workString, substringLength, byteSeparatorLen)
+                workString2 = substringB(workString, substringLength, If(byteSeparatorLen > 0, byteSeparatorLen, enc.GetByteCount(workString)))
                 myStream.WriteLine(workString2 & lineTerminator)
                 substringLength = substringLength + workString2.Length
             Loop Until substringLength >= arrayLength

@@ -17,6 +17,9 @@ Public Class ProgressDialog
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
+        ' A DialogResult on the button (CancelButton sets one too) would close the dialog while the
+        ' worker still runs; the dialog closes only when the worker ends.
+        ButtonCancel.DialogResult = DialogResult.None
         workerArgument = fileListObj
         ' The pre-scan estimate is the denominator for the collection phase until hashing starts.
         maxTargets = fileListObj.getPredictiveFiles

@@ -187,11 +187,11 @@ Public Class TargetFileInfo
     ''' time value.
     ''' </summary>
     Public Function getCreateDateTime() As String
-        getCreateDateTime = FormatDateTime(myFileInfo.CreationTime, DateFormat.GeneralDate)
+        getCreateDateTime = myFileInfo.CreationTime.ToString("yyyy/MM/dd HH:mm:ss")
     End Function
 
     Public Function getUpdateDateTime() As String
-        getUpdateDateTime = FormatDateTime(myFileInfo.LastWriteTime, DateFormat.GeneralDate)
+        getUpdateDateTime = myFileInfo.LastWriteTime.ToString("yyyy/MM/dd HH:mm:ss")
     End Function
 
     Private Function getAttribute() As String

@@ -30,6 +30,7 @@ Public Class TargetFileList
                 predictiveFiles = PREDICTIVE_DEFAULT
             End If
         Catch ex As SecurityException
+            predictiveFiles = PREDICTIVE_DEFAULT
         Catch ex As UnauthorizedAccessException
             ' An UnauthorizedAccessException on the root reaches the caller, while other failures
             ' fall back to the default estimate.
@@ -101,11 +102,12 @@ Public Class TargetFileList
             ' Plus one for the root folder itself.
             outputListFormat.putFooter(targetFolderInfo.getNumberOfSubfolder + 1, targetFolderInfo.getNumberOfFile, targetFolderInfo.getTotalFileSize)
         Catch ex As SecurityException
+            Throw
         Catch ex As UnauthorizedAccessException
             Throw
         Catch ex As Exception
             ' The partial output is deleted only after ListFormat is disposed, so the file is
-            ' closed first. An UnauthorizedAccessException keeps the file.
+            ' closed first. A SecurityException or UnauthorizedAccessException keeps the file.
             backupFlag = True
             Throw
         Finally

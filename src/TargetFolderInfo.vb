@@ -278,6 +278,10 @@ Public Class TargetFolderInfo
 			Next
 			myFileList.Clear()
 			Throw
+		Finally
+			' The Shell objects made for the dimension column are released with this folder.
+			If myFolder IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(myFolder) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(myFolder)
+			If myShell IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(myShell) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(myShell)
 		End Try
 	End Sub
 
@@ -443,7 +447,7 @@ Public Class TargetFolderInfo
 	End Function
 	''' <summary>フォルダー作成日時を返します。</summary>
 	Public Function getCreateDateTime() As String
-		Return FormatDateTime(Me.myFolderInfo.CreationTime, Microsoft.VisualBasic.DateFormat.GeneralDate)
+		Return Me.myFolderInfo.CreationTime.ToString("yyyy/MM/dd HH:mm:ss")
 	End Function
 	''' <summary>フォルダー属性を返します。</summary>
 	Private Function getAttribute() As String
@@ -711,7 +715,7 @@ Public Class TargetFolderInfo
 
 		ElseIf My.Settings.ListOrderCreateDate = True Then
 			If My.Settings.ListOrderAscending = True Then
-				' getCreateDateTime returns formatted text, so this compares strings.
+				' getCreateDateTime returns year-first text, so comparing strings follows time order.
 				rtnValue = Me.getCreateDateTime.CompareTo(DirectCast(obj, TargetFolderInfo).getCreateDateTime)
 			Else
 				rtnValue = DirectCast(obj, TargetFolderInfo).getCreateDateTime.CompareTo(Me.getCreateDateTime)

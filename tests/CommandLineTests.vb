@@ -60,13 +60,15 @@ Public Class CommandLineTests
     End Sub
     <Fact>
     Public Sub OptionErrorIsLoggedAndOpensTheWindow()
-        Dim work As String = Path.GetDirectoryName(NewFolder())
-        Using program As Process = StartProgram(work, work, "/F", "*.txt", "target")
-            Assert.False(program.WaitForExit(5000))
-            program.Kill()
-        End Using
-        Dim log As String = File.ReadAllText(Directory.GetFiles(Path.Combine(work, "WinTree.NET")).Single(), ShiftJis)
-        Assert.Contains("AUTO: コマンドオプションの指定に誤りがあります。", log)
+        For Each args In {({"/F", "*.txt", "target"}), ({"/A", ".", "/M", "1.5", "target"})}
+            Dim work As String = Path.GetDirectoryName(NewFolder())
+            Using program As Process = StartProgram(work, work, args)
+                Assert.False(program.WaitForExit(5000))
+                program.Kill()
+            End Using
+            Dim log As String = File.ReadAllText(Directory.GetFiles(Path.Combine(work, "WinTree.NET")).Single(), ShiftJis)
+            Assert.Contains("AUTO: コマンドオプションの指定に誤りがあります。", log)
+        Next
     End Sub
 
     ''' <summary>At the first start, older versions' settings folders under HOME are tidied and newer ones kept.</summary>

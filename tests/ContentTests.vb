@@ -77,6 +77,15 @@ Public Class ContentTests
         Assert.Equal({"p.B", "q.b"}, Names(MakeList(cased)))
         My.Settings.ListOrderCaseInsensitive = False
         Assert.Equal({"q.b", "p.B"}, Names(MakeList(cased)))
+
+        ' Times that differ in the hour's digit count, and across a year end.
+        Dim timed As String = NewFolder()
+        Write(timed, "d.txt", "", New DateTime(2021, 1, 1, 10, 0, 0))
+        Write(timed, "e.txt", "", New DateTime(2020, 12, 31, 10, 0, 0))
+        Write(timed, "f.txt", "", New DateTime(2021, 1, 1, 9, 0, 0))
+        My.Settings.ListOrderExtension = False
+        My.Settings.ListOrderUpdateDate = True
+        Assert.Equal({"e.txt", "f.txt", "d.txt"}, Names(MakeList(timed)))
     End Sub
 
     <Fact>
@@ -124,6 +133,11 @@ Public Class ContentTests
             "+- a_long_name_that_does_not          33 2020/01/02 03:04:05",
             "   _fit.txt",
             ""}, lines.Skip(5).Take(8))
+
+        My.Settings.ListFormatBorderHalfBorder = ""
+        lines = MakeList(folder)
+        Assert.Equal({"ファイル一覧作成日時 2026/12/15 10:20:30", ""}, {lines(0), lines(3)})
+        Assert.Equal("2 個のフォルダと 2 個 42 Byte のファイルがあります。", lines.Last())
     End Sub
 
     <Fact>

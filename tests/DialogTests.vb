@@ -23,7 +23,9 @@ Public Class DialogTests
         Dim seen As New List(Of String)
         ShowModal(New FormSetting(), Sub(dialog)
                                          For Each check In {({dialog.TextBoxTab3MaxColumn, "40"}), ({dialog.TextBoxTab3Mergin, "-1"}),
-                                                            ({dialog.TextBoxTab3SizeColumns, "7"}), ({dialog.TextBoxTab5HierarchyLimit, "0"})}
+                                                            ({dialog.TextBoxTab3SizeColumns, "7"}), ({dialog.TextBoxTab5HierarchyLimit, "0"}),
+                                                            ({dialog.TextBoxTab3MaxColumn, "1.5"}), ({dialog.TextBoxTab3Mergin, "1."}),
+                                                            ({dialog.TextBoxTab3SizeColumns, "9."}), ({dialog.TextBoxTab5HierarchyLimit, "1."})}
                                              Dim box As TextBox = check(0)
                                              Dim previous As String = box.Text
                                              box.Text = check(1)
@@ -35,6 +37,10 @@ Public Class DialogTests
                                          dialog.ButtonCancel.PerformClick()
                                      End Sub)
         Assert.Equal({"「桁数の制限」の指定値では表示項目をすべて表示できません。" & Environment.NewLine & "52桁以上を指定してください。", "TabPage3",
+                      "「余白の行数」に有効値を指定してください。", "TabPage3",
+                      "「サイズの桁数」に有効値を指定してください。", "TabPage3",
+                      "「最大階層」に有効値を指定してください。", "TabPage5",
+                      "「桁数の制限」に有効値を指定してください。", "TabPage3",
                       "「余白の行数」に有効値を指定してください。", "TabPage3",
                       "「サイズの桁数」に有効値を指定してください。", "TabPage3",
                       "「最大階層」に有効値を指定してください。", "TabPage5"}, seen)

@@ -36,6 +36,31 @@ Public Class MainWindowTests
         Assert.Equal("target,,< Folder >,,," & folder, listed("targetのファイル一覧.csv"))
     End Sub
 
+    ''' <summary>Cancel keeps the progress dialog open until the work has stopped.</summary>
+    <Fact>
+    Public Sub ProgressDialogCancelWaitsForTheWorkToStop()
+        Dim started As Boolean = False
+        Dim stopped As Boolean = False
+        Dim work As ComponentModel.DoWorkEventHandler = Sub(sender, e)
+                                                            started = True
+                                                            Do Until CType(sender, ComponentModel.BackgroundWorker).CancellationPending
+                                                                Threading.Thread.Sleep(10)
+                                                            Loop
+                                                            Threading.Thread.Sleep(300)
+                                                            stopped = True
+                                                            e.Cancel = True
+                                                        End Sub
+        Using files As New TargetFileList(NewFolder(), New FileFilter(Nothing, FileFilterDateType.NONE, DateTime.MinValue, DateTime.MinValue))
+            Assert.Equal(DialogResult.Cancel, ShowModal(New ProgressDialog(work, files), Sub(dialog)
+                                                                                            Do Until started
+                                                                                                Application.DoEvents()
+                                                                                            Loop
+                                                                                            dialog.ButtonCancel.PerformClick()
+                                                                                        End Sub))
+        End Using
+        Assert.True(stopped)
+    End Sub
+
     <Fact>
     Public Sub FolderTextChecksWarnAndListNothing()
         ResetSettings()

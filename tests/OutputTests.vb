@@ -6,7 +6,7 @@ Public Class OutputTests
     Public Sub CsvListingHasRowsWithRelativeNames()
         ResetSettings()
         My.Settings.ListOutputCsv = True
-        Dim folder As String = NewFolder("a.txt", "sub/c.txt")
+        Dim folder As String = NewFolder("a.txt", "x,y.txt", "sub/c.txt")
         Dim lines() As String = MakeList(folder)
         Assert.Equal("ファイル一覧作成日時,2026/12/15,10:20:30", lines(0))
         Assert.Equal(New String() {
@@ -16,8 +16,9 @@ Public Class OutputTests
             "target/sub,,< Folder >,,," & folder & "/sub",
             "target/sub,c.txt,9,2020/01/02,03:04:05," & folder & "/sub/c.txt",
             "target,a.txt,5,2020/01/02,03:04:05," & folder & "/a.txt",
+            "target,""x,y.txt"",7,2020/01/02,03:04:05,""" & folder & "/x,y.txt""",
             New String("─"c, 39),
-            "2 個のフォルダと 2 個 14 Byte のファイルがあります。"}, lines.Skip(2))
+            "2 個のフォルダと 3 個 21 Byte のファイルがあります。"}, lines.Skip(2))
     End Sub
 
     <Fact>
