@@ -26,7 +26,7 @@ Partial Class FormMain
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormMain))
         Me.LabelTargetFolder = New System.Windows.Forms.Label()
         Me.TextBoxTargetFolder = New System.Windows.Forms.TextBox()
-        Me.ButtonReffer = New System.Windows.Forms.Button()
+        Me.ButtonRefer = New System.Windows.Forms.Button()
         Me.ButtonSetting = New System.Windows.Forms.Button()
         Me.ButtonProc = New System.Windows.Forms.Button()
         Me.ButtonEnd = New System.Windows.Forms.Button()
@@ -65,15 +65,15 @@ Partial Class FormMain
         Me.TextBoxTargetFolder.Size = New System.Drawing.Size(189, 25)
         Me.TextBoxTargetFolder.TabIndex = 1
         '
-        'ButtonReffer
+        'ButtonRefer
         '
-        Me.ButtonReffer.Location = New System.Drawing.Point(322, 12)
-        Me.ButtonReffer.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.ButtonReffer.Name = "ButtonReffer"
-        Me.ButtonReffer.Size = New System.Drawing.Size(28, 25)
-        Me.ButtonReffer.TabIndex = 2
-        Me.ButtonReffer.Text = "..."
-        Me.ButtonReffer.UseVisualStyleBackColor = True
+        Me.ButtonRefer.Location = New System.Drawing.Point(322, 12)
+        Me.ButtonRefer.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.ButtonRefer.Name = "ButtonRefer"
+        Me.ButtonRefer.Size = New System.Drawing.Size(28, 25)
+        Me.ButtonRefer.TabIndex = 2
+        Me.ButtonRefer.Text = "..."
+        Me.ButtonRefer.UseVisualStyleBackColor = True
         '
         'ButtonSetting
         '
@@ -204,7 +204,7 @@ Partial Class FormMain
         Me.ClientSize = New System.Drawing.Size(360, 174)
         Me.Controls.Add(Me.PanelFileFilter)
         Me.Controls.Add(Me.ButtonEnd)
-        Me.Controls.Add(Me.ButtonReffer)
+        Me.Controls.Add(Me.ButtonRefer)
         Me.Controls.Add(Me.ButtonProc)
         Me.Controls.Add(Me.ButtonSetting)
         Me.Controls.Add(Me.LabelTargetFolder)
@@ -224,7 +224,7 @@ Partial Class FormMain
     End Sub
     Friend WithEvents LabelTargetFolder As System.Windows.Forms.Label
     Friend WithEvents TextBoxTargetFolder As System.Windows.Forms.TextBox
-    Friend WithEvents ButtonReffer As System.Windows.Forms.Button
+    Friend WithEvents ButtonRefer As System.Windows.Forms.Button
     Friend WithEvents ButtonSetting As System.Windows.Forms.Button
     Friend WithEvents ButtonProc As System.Windows.Forms.Button
     Friend WithEvents ButtonEnd As System.Windows.Forms.Button

@@ -170,7 +170,7 @@ Public Class FormMain
         End Try
     End Sub
 
-    Private Sub FormMain_FormCloased(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
+    Private Sub FormMain_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         ' The position is saved only when the window was actually shown, not after a command-line
         ' run.
         If Environment.ExitCode = RESULT_OPEN_WINDOW Then
@@ -181,7 +181,7 @@ Public Class FormMain
         End If
     End Sub
 
-    Private Sub ButtonReffer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReffer.Click
+    Private Sub ButtonReffer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRefer.Click
 
         If (Not String.IsNullOrEmpty(TextBoxTargetFolder.Text)) AndAlso (Not File.Exists(TextBoxTargetFolder.Text)) AndAlso Directory.Exists(TextBoxTargetFolder.Text) Then
             FolderBrowserDialog1.RootFolder = System.Environment.SpecialFolder.MyComputer
@@ -320,7 +320,7 @@ Public Class FormMain
         End If
 
         ' The timestamp is taken before scanning, so the list records when the scan started.
-        Dim aimeDate As String = System.DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+        Dim currentDate As String = System.DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
@@ -442,7 +442,7 @@ Public Class FormMain
 
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                 Try
-                    targetFiles.putFileList(aimeDate, defList)
+                    targetFiles.putFileList(currentDate, defList)
                     If My.Settings.OpenResult Then
                         System.Diagnostics.Process.Start(defList)
                     Else
@@ -697,12 +697,12 @@ Public Class FormMain
     End Function
 
     Private Function autoProc(ByVal targetFolder As String, ByVal outputFolder As String, ByVal fileFilterList As String, ByVal maxOutputFiles As Integer) As Integer
-        Dim aimeDate As String = System.DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+        Dim currentDate As String = System.DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
         Dim targetFiles As TargetFileList = Nothing
 
         ' "yyyy/MM/dd HH:mm:ss" becomes "yyyyMMdd_HHmmss". Two runs within the same second map to
         ' the same file name.
-        Dim outputListFile As String = aimeDate.Replace("/", "")
+        Dim outputListFile As String = currentDate.Replace("/", "")
         outputListFile = outputListFile.Replace(":", "")
         outputListFile = outputListFile.Replace(" ", "_")
         outputListFile = outputFolder & outputListFile
@@ -754,7 +754,7 @@ Public Class FormMain
 
 
         Try
-            targetFiles.putFileList(aimeDate, outputListFile)
+            targetFiles.putFileList(currentDate, outputListFile)
         Catch ex As System.Security.SecurityException
             Call putDebugLog("AUTO: 出力先フォルダへのアクセスが拒否されました。" & Environment.NewLine & Environment.CommandLine)
             Return RESULT_COMMAND_NG
@@ -870,12 +870,12 @@ Public Class FormMain
     ''' instead.
     ''' </summary>
     Private Sub putErrorResult(ByVal outputFile As String, ByVal errorInfo As String)
-        Dim aimeEncording As Encoding = Encoding.GetEncoding("Shift-JIS")
+        Dim sjisEncoding As Encoding = Encoding.GetEncoding("Shift-JIS")
         Dim sw As System.IO.StreamWriter = Nothing
         Dim deleteFile As Boolean = False
 
         Try
-            sw = New System.IO.StreamWriter(outputFile, False, aimeEncording)
+            sw = New System.IO.StreamWriter(outputFile, False, sjisEncoding)
 
             sw.WriteLine(Environment.CommandLine)
             sw.WriteLine(errorInfo)
@@ -901,7 +901,7 @@ Public Class FormMain
     ''' this from error handlers cannot throw.
     ''' </summary>
     Private Sub putDebugLog(ByVal errorInfo As String)
-        Dim aimeEncording As Encoding = Encoding.GetEncoding("Shift-JIS")
+        Dim sjisEncoding As Encoding = Encoding.GetEncoding("Shift-JIS")
         Dim logFolder As String = System.IO.Path.GetTempPath()
         If Not logFolder.EndsWith(Path.DirectorySeparatorChar) Then logFolder &= Path.DirectorySeparatorChar
         logFolder &= My.Application.Info.Title
@@ -913,12 +913,12 @@ Public Class FormMain
             End Try
         End If
 
-        Dim loggFile As String = logFolder & Path.DirectorySeparatorChar & System.DateTime.Now.ToString("yyyyMMdd") & ".error.log"
+        Dim logFile As String = logFolder & Path.DirectorySeparatorChar & System.DateTime.Now.ToString("yyyyMMdd") & ".error.log"
         Dim sw As System.IO.StreamWriter = Nothing
         Dim deleteFile As Boolean = False
 
         Try
-            sw = New System.IO.StreamWriter(loggFile, True, aimeEncording)
+            sw = New System.IO.StreamWriter(logFile, True, sjisEncoding)
 
             sw.WriteLine(System.DateTime.Now.ToString("[yyyy/MM/dd HH:mm:ss]----------"))
             sw.WriteLine(errorInfo)
@@ -928,7 +928,7 @@ Public Class FormMain
         Finally
             If sw IsNot Nothing Then
                 sw.Close()
-                If deleteFile Then System.IO.File.Delete(loggFile)
+                If deleteFile Then System.IO.File.Delete(logFile)
             End If
         End Try
 

@@ -76,7 +76,7 @@ Partial Class FormSetting
         Me.LabelSettingTab3_3 = New System.Windows.Forms.Label()
         Me.LabelSettingTab3_1 = New System.Windows.Forms.Label()
         Me.TabPage4 = New System.Windows.Forms.TabPage()
-        Me.RadioButtonTab4HtnlOutput = New System.Windows.Forms.RadioButton()
+        Me.RadioButtonTab4HtmlOutput = New System.Windows.Forms.RadioButton()
         Me.RadioButtonTab4CsvOutput = New System.Windows.Forms.RadioButton()
         Me.RadioButtonTab4TextOutput = New System.Windows.Forms.RadioButton()
         Me.GroupBoxTab4HtmlOutput = New System.Windows.Forms.GroupBox()
@@ -726,7 +726,7 @@ Partial Class FormSetting
         'TabPage4
         '
         Me.TabPage4.BackColor = System.Drawing.SystemColors.Control
-        Me.TabPage4.Controls.Add(Me.RadioButtonTab4HtnlOutput)
+        Me.TabPage4.Controls.Add(Me.RadioButtonTab4HtmlOutput)
         Me.TabPage4.Controls.Add(Me.RadioButtonTab4CsvOutput)
         Me.TabPage4.Controls.Add(Me.RadioButtonTab4TextOutput)
         Me.TabPage4.Controls.Add(Me.GroupBoxTab4HtmlOutput)
@@ -738,17 +738,17 @@ Partial Class FormSetting
         Me.TabPage4.TabIndex = 3
         Me.TabPage4.Text = "出力形式"
         '
-        'RadioButtonTab4HtnlOutput
+        'RadioButtonTab4HtmlOutput
         '
-        Me.RadioButtonTab4HtnlOutput.AutoSize = True
-        Me.RadioButtonTab4HtnlOutput.Location = New System.Drawing.Point(10, 49)
-        Me.RadioButtonTab4HtnlOutput.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.RadioButtonTab4HtnlOutput.Name = "RadioButtonTab4HtnlOutput"
-        Me.RadioButtonTab4HtnlOutput.Size = New System.Drawing.Size(180, 22)
-        Me.RadioButtonTab4HtnlOutput.TabIndex = 1
-        Me.RadioButtonTab4HtnlOutput.TabStop = True
-        Me.RadioButtonTab4HtnlOutput.Text = "一覧をHTML形式で作成する"
-        Me.RadioButtonTab4HtnlOutput.UseVisualStyleBackColor = True
+        Me.RadioButtonTab4HtmlOutput.AutoSize = True
+        Me.RadioButtonTab4HtmlOutput.Location = New System.Drawing.Point(10, 49)
+        Me.RadioButtonTab4HtmlOutput.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.RadioButtonTab4HtmlOutput.Name = "RadioButtonTab4HtmlOutput"
+        Me.RadioButtonTab4HtmlOutput.Size = New System.Drawing.Size(180, 22)
+        Me.RadioButtonTab4HtmlOutput.TabIndex = 1
+        Me.RadioButtonTab4HtmlOutput.TabStop = True
+        Me.RadioButtonTab4HtmlOutput.Text = "一覧をHTML形式で作成する"
+        Me.RadioButtonTab4HtmlOutput.UseVisualStyleBackColor = True
         '
         'RadioButtonTab4CsvOutput
         '
@@ -1130,7 +1130,7 @@ Partial Class FormSetting
     Friend WithEvents CheckBoxTab1Dimension As System.Windows.Forms.CheckBox
     Friend WithEvents RadioButtonTab4CsvOutput As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButtonTab4TextOutput As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButtonTab4HtnlOutput As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonTab4HtmlOutput As System.Windows.Forms.RadioButton
     Friend WithEvents CheckBoxTab4LinkAbsoluteURL As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBoxTab1SHA256 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBoxTab1SHA1 As System.Windows.Forms.CheckBox

@@ -130,18 +130,18 @@ Public Class FormSetting
                     If System.IO.Path.GetFileName(Me.htmlBaseFiles(i)) = My.Settings.ListOutputHtmlStyle Then selectedIndex = i
                 Next
                 Me.ComboBoxTab4Style.SelectedIndex = selectedIndex
-                Me.RadioButtonTab4HtnlOutput.Checked = My.Settings.ListOutputHtml
+                Me.RadioButtonTab4HtmlOutput.Checked = My.Settings.ListOutputHtml
             Else
-                Me.RadioButtonTab4HtnlOutput.Checked = False
-                Me.RadioButtonTab4HtnlOutput.Enabled = False
+                Me.RadioButtonTab4HtmlOutput.Checked = False
+                Me.RadioButtonTab4HtmlOutput.Enabled = False
             End If
         Catch ex As Exception
-            Me.RadioButtonTab4HtnlOutput.Checked = False
-            Me.RadioButtonTab4HtnlOutput.Enabled = False
+            Me.RadioButtonTab4HtmlOutput.Checked = False
+            Me.RadioButtonTab4HtmlOutput.Enabled = False
         End Try
         ' Captured once so the HTML handler can restore it after greying.
         Me.defaultComboBoxTab4Color = Me.ComboBoxTab4Style.ForeColor
-        If Me.RadioButtonTab4HtnlOutput.Checked = False Then
+        If Me.RadioButtonTab4HtmlOutput.Checked = False Then
             ' The combo is owner-drawn with this colour, so grey marks the style as inactive.
             Me.ComboBoxTab4Style.ForeColor = System.Drawing.Color.DarkGray
         End If
@@ -154,7 +154,7 @@ Public Class FormSetting
         If Me.CheckBoxTab4LinkFolder.Checked = False AndAlso Me.CheckBoxTab4LinkFile.Checked = False Then
             Me.CheckBoxTab4LinkAbsoluteURL.Enabled = False
         End If
-        Me.GroupBoxTab4HtmlOutput.Enabled = Me.RadioButtonTab4HtnlOutput.Checked
+        Me.GroupBoxTab4HtmlOutput.Enabled = Me.RadioButtonTab4HtmlOutput.Checked
 
         Me.CheckBoxTab5IncludeHidden.Checked = My.Settings.IncludeHidden
         Me.CheckBoxTab5CheckAllSubFolder.Checked = My.Settings.CheckAllSubFolder
@@ -267,7 +267,7 @@ Public Class FormSetting
 
         Me.RadioButtonTab4TextOutput.Checked = True
         Me.RadioButtonTab4CsvOutput.Checked = False
-        Me.RadioButtonTab4HtnlOutput.Checked = False
+        Me.RadioButtonTab4HtmlOutput.Checked = False
         If Me.ComboBoxTab4Style.Items.Count > 0 Then
             Me.ComboBoxTab4Style.SelectedIndex = 0
         End If
@@ -445,7 +445,7 @@ Public Class FormSetting
 
         Dim listHtmlModel As String
         '----- 「４．出力形式」の各タブを調整する -------------------------
-        If Me.RadioButtonTab4HtnlOutput.Checked Then
+        If Me.RadioButtonTab4HtmlOutput.Checked Then
             ' If the chosen template was deleted while the dialog was open, the dialog closes as
             ' Cancel and nothing is saved.
             listHtmlModel = Me.htmlBaseFiles(Me.ComboBoxTab4Style.SelectedIndex)
@@ -523,7 +523,7 @@ Public Class FormSetting
 
         My.Settings.ListOutputText = Me.RadioButtonTab4TextOutput.Checked
         My.Settings.ListOutputCsv = Me.RadioButtonTab4CsvOutput.Checked
-        My.Settings.ListOutputHtml = Me.RadioButtonTab4HtnlOutput.Checked
+        My.Settings.ListOutputHtml = Me.RadioButtonTab4HtmlOutput.Checked
         ' If no templates were found, an empty style name is stored.
         If Me.ComboBoxTab4Style.Items.Count > 0 Then
             My.Settings.ListOutputHtmlStyle = System.IO.Path.GetFileName(Me.htmlBaseFiles(Me.ComboBoxTab4Style.SelectedIndex))
@@ -849,13 +849,13 @@ Public Class FormSetting
     ''' <summary>
     ''' Greys the style combo and disables the HTML group unless HTML output is chosen.
     ''' </summary>
-    Private Sub RadioButtonTab4HtnlOutput_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonTab4HtnlOutput.CheckedChanged
-        If Me.RadioButtonTab4HtnlOutput.Checked Then
+    Private Sub RadioButtonTab4HtnlOutput_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonTab4HtmlOutput.CheckedChanged
+        If Me.RadioButtonTab4HtmlOutput.Checked Then
             Me.ComboBoxTab4Style.ForeColor = Me.defaultComboBoxTab4Color
         Else
             Me.ComboBoxTab4Style.ForeColor = System.Drawing.Color.DarkGray
         End If
-        Me.GroupBoxTab4HtmlOutput.Enabled = Me.RadioButtonTab4HtnlOutput.Checked
+        Me.GroupBoxTab4HtmlOutput.Enabled = Me.RadioButtonTab4HtmlOutput.Checked
     End Sub
 
     ''' <summary>

@@ -28,7 +28,7 @@ Partial Class FormVersion
         Me.LabelAppName = New System.Windows.Forms.Label()
         Me.OK_Button = New System.Windows.Forms.Button()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.LabelSpetialTanks = New System.Windows.Forms.Label()
+        Me.LabelSpecialThanks = New System.Windows.Forms.Label()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -79,22 +79,22 @@ Partial Class FormVersion
         Me.PictureBox1.TabIndex = 8
         Me.PictureBox1.TabStop = False
         '
-        'LabelSpetialTanks
+        'LabelSpecialThanks
         '
-        Me.LabelSpetialTanks.AutoSize = True
-        Me.LabelSpetialTanks.Font = New System.Drawing.Font("メイリオ", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelSpetialTanks.Location = New System.Drawing.Point(117, 63)
-        Me.LabelSpetialTanks.Name = "LabelSpetialTanks"
-        Me.LabelSpetialTanks.Size = New System.Drawing.Size(175, 17)
-        Me.LabelSpetialTanks.TabIndex = 9
-        Me.LabelSpetialTanks.Text = "Special thanks HANAKO (WinTree)"
+        Me.LabelSpecialThanks.AutoSize = True
+        Me.LabelSpecialThanks.Font = New System.Drawing.Font("メイリオ", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelSpecialThanks.Location = New System.Drawing.Point(117, 63)
+        Me.LabelSpecialThanks.Name = "LabelSpecialThanks"
+        Me.LabelSpecialThanks.Size = New System.Drawing.Size(175, 17)
+        Me.LabelSpecialThanks.TabIndex = 9
+        Me.LabelSpecialThanks.Text = "Special thanks HANAKO (WinTree)"
         '
         'FormVersion
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 18.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(300, 119)
-        Me.Controls.Add(Me.LabelSpetialTanks)
+        Me.Controls.Add(Me.LabelSpecialThanks)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.LabelCopyright)
         Me.Controls.Add(Me.LabelVersion)
@@ -118,6 +118,6 @@ Partial Class FormVersion
     Friend WithEvents LabelAppName As System.Windows.Forms.Label
     Friend WithEvents OK_Button As System.Windows.Forms.Button
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents LabelSpetialTanks As System.Windows.Forms.Label
+    Friend WithEvents LabelSpecialThanks As System.Windows.Forms.Label
 
 End Class

@@ -487,7 +487,7 @@ Public Class ListFormat
     ''' </summary>
     Public Sub putListInfo(ByVal treeElements As String, ByVal isHtmlLink As Boolean, ByVal listItemFullName As String, ByVal listItemInfo As String)
         Dim elements As String
-        Dim elenetsLen As Integer
+        Dim nameIndex As Integer
 
         Dim childName As String
         Dim childNameOutPath As String
@@ -604,11 +604,11 @@ Public Class ListFormat
         myStream.WriteLine(workItemInfo & lineTerminator)
 
         If (foldername.Length < childName.Length) Then
-            elenetsLen = foldername.Length
+            nameIndex = foldername.Length
             ' Each pass writes the next chunk of at most maxColumn bytes. Adding the chunk length
             ' minus 1 moves the index to the next unwritten character once Next adds 1.
-            For elenetsLen = elenetsLen To childName.Length - 1
-                foldername = substringB(childName, elenetsLen, maxColumn)
+            For nameIndex = nameIndex To childName.Length - 1
+                foldername = substringB(childName, nameIndex, maxColumn)
 
 
                 If (My.Settings.ListOutputHtml = True) Then
@@ -623,8 +623,8 @@ Public Class ListFormat
 
                 myStream.WriteLine(elements & htmlListString & lineTerminator)
 
-                elenetsLen = elenetsLen + foldername.Length - 1
-            Next elenetsLen
+                nameIndex = nameIndex + foldername.Length - 1
+            Next nameIndex
 
         End If
 
@@ -666,14 +666,14 @@ Public Class ListFormat
 
     ''' <summary>
     ''' Lists file names separated by ", ", several per line, wrapping within ListFormatMaxColumn
-    ''' minus 1 minus the tree width. Link markup is not counted; byteLength2 holds only the byte
+    ''' minus 1 minus the tree width. Link markup is not counted; lineBytes holds only the byte
     ''' width of names plus 2 per separator.
     ''' </summary>
     Public Sub putStyle2ListInfo(ByVal treeElements As String, ByVal fileNameList() As String)
-        Dim byteLength As Integer
+        Dim fileIndex As Integer
         Dim byteColumns As Integer
-        Dim stringLength As Integer
-        Dim byteLength2 As Integer
+        Dim nameIndex As Integer
+        Dim lineBytes As Integer
 
         Dim filename As String
         Dim filenameOutPath As String
@@ -688,20 +688,20 @@ Public Class ListFormat
         maxColumn = My.Settings.ListFormatMaxColumn - 1 - enc.GetByteCount(myListString)
         currentlistString = ""
         fileArea = 0
-        byteLength2 = 0
+        lineBytes = 0
 
 
         If (My.Settings.ListOutputHtml = True) Then
             myListString = System.Net.WebUtility.HtmlEncode(myListString)
         End If
 
-        For byteLength = 0 To fileNameList.Length - 1
+        For fileIndex = 0 To fileNameList.Length - 1
 
-            filename = Path.GetFileName(fileNameList(byteLength))
+            filename = Path.GetFileName(fileNameList(fileIndex))
             If (My.Settings.ListOutputHtmlLinkAbsoluteURL = True) Then
-                filenameOutPath = fileNameList(byteLength)
+                filenameOutPath = fileNameList(fileIndex)
             Else
-                filenameOutPath = fileNameList(byteLength).Substring(relativePathStartIndex)
+                filenameOutPath = fileNameList(fileIndex).Substring(relativePathStartIndex)
             End If
 
             If (My.Settings.ListOutputHtml = True) Then
@@ -712,7 +712,7 @@ Public Class ListFormat
             byteColumns = enc.GetByteCount(filename)
             ' A name that would reach maxColumn starts a new line. The flushed line keeps its
             ' trailing comma because TrimEnd removes only the space.
-            If (byteLength2 + byteColumns >= maxColumn) Then
+            If (lineBytes + byteColumns >= maxColumn) Then
                 If (currentlistString.Length > 0) Then
                     myStream.WriteLine((myListString & currentlistString.TrimEnd() & lineTerminator))
                 End If
@@ -735,9 +735,9 @@ Public Class ListFormat
                     myStream.Write((myListString & htmlListString))
 
                     If (currentlistString.Length < filename.Length) Then
-                        For stringLength = currentlistString.Length To filename.Length - 1
+                        For nameIndex = currentlistString.Length To filename.Length - 1
                             myStream.WriteLine((lineTerminator))
-                            currentlistString = substringB(filename, stringLength, maxColumn)
+                            currentlistString = substringB(filename, nameIndex, maxColumn)
 
                             If (My.Settings.ListOutputHtml = True) Then
                                 If (My.Settings.ListOutputHtmlLinkFile = True) Then
@@ -750,19 +750,19 @@ Public Class ListFormat
                             End If
 
                             myStream.Write((myListString & htmlListString))
-                            stringLength = stringLength + currentlistString.Length - 1
-                        Next stringLength
+                            nameIndex = nameIndex + currentlistString.Length - 1
+                        Next nameIndex
 
                     End If
 
-                    If (byteLength < (fileNameList.Length - 1)) Then
+                    If (fileIndex < (fileNameList.Length - 1)) Then
                         myStream.WriteLine("," & lineTerminator)
                     Else
                         myStream.WriteLine(lineTerminator)
                     End If
                     currentlistString = ""
                     fileArea = 0
-                    byteLength2 = 0
+                    lineBytes = 0
                 Else
                     If (My.Settings.ListOutputHtml = True) Then
                         If (My.Settings.ListOutputHtmlLinkFile = True) Then
@@ -775,7 +775,7 @@ Public Class ListFormat
                     End If
                     currentlistString = currentlistString & ", "
                     fileArea = 1
-                    byteLength2 = byteColumns + 2
+                    lineBytes = byteColumns + 2
                 End If
 
             Else
@@ -790,9 +790,9 @@ Public Class ListFormat
                     currentlistString = currentlistString & filename
                 End If
                 currentlistString = currentlistString & ", "
-                byteLength2 = byteLength2 + (byteColumns + 2)
+                lineBytes = lineBytes + (byteColumns + 2)
             End If
-        Next byteLength
+        Next fileIndex
 
         If (currentlistString.Length > 0) Then
             ' The last line drops its trailing ", ".
@@ -912,11 +912,11 @@ Public Class ListFormat
     ''' The result is 1 + 4 + 3 + 4 = 12 bytes, which is DIMENSION_COLUMNS. A side longer than 4
     ''' digits is shown as "----", and a missing side blanks the whole field.
     ''' </summary>
-    Public Function getDimensionField(ByVal width As String, ByVal heigth As String)
+    Public Function getDimensionField(ByVal width As String, ByVal height As String)
         Dim columnData As String
         Dim rowData As String
 
-        If (String.IsNullOrEmpty(width) OrElse String.IsNullOrEmpty(heigth)) Then
+        If (String.IsNullOrEmpty(width) OrElse String.IsNullOrEmpty(height)) Then
             Return New String(Char.Parse(" "), DIMENSION_COLUMNS)
         End If
         If (width.Length > 4) Then
@@ -925,11 +925,11 @@ Public Class ListFormat
             columnData = width.PadLeft(4)
         End If
 
-        If (heigth.Length > 4) Then
+        If (height.Length > 4) Then
             rowData = "----"
 
         Else
-            rowData = heigth.PadLeft(4)
+            rowData = height.PadLeft(4)
         End If
 
         Return (" " & columnData & " x " & rowData)
@@ -1013,8 +1013,8 @@ Public Class ListFormat
     ''' </summary>
     Private Function getTree(ByVal treeElements As String) As String
         getTree = ""
-        For byteColumns As Integer = 0 To treeElements.Length - 1
-            Dim treeMark As String = treeElements.Substring(byteColumns, 1)
+        For level As Integer = 0 To treeElements.Length - 1
+            Dim treeMark As String = treeElements.Substring(level, 1)
 
             If (treeMark = "V") Then
                 getTree = getTree & elementVertical

@@ -6,7 +6,7 @@ Imports System.ComponentModel
 ''' </summary>
 Public Class ProgressDialog
     Private workerArgument As Object = Nothing
-    Private wokerError As Exception = Nothing
+    Private workerError As Exception = Nothing
     Private maxTargets As Long = 0
     Private completedTargets As Long = 0
     Private isGettingHash As Boolean = False
@@ -34,7 +34,7 @@ Public Class ProgressDialog
 
     Public ReadOnly Property [Error]() As Exception
         Get
-            Return wokerError
+            Return workerError
         End Get
     End Property
 
@@ -100,7 +100,7 @@ Public Class ProgressDialog
     Private Sub BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         ' An error takes priority over cancellation.
         If Not (e.Error Is Nothing) Then
-            wokerError = e.Error
+            workerError = e.Error
             Me.DialogResult = Windows.Forms.DialogResult.Abort
         Else
             If e.Cancelled Then

@@ -153,8 +153,8 @@ Public Class TargetFileInfo
         mySHA256Hash = myHashBuf.ToString
     End Sub
 
-    Public Sub setTreeElements(ByVal treeEelments As String)
-        myTreeElements = treeEelments
+    Public Sub setTreeElements(ByVal treeElements As String)
+        myTreeElements = treeElements
     End Sub
 
     ''' <summary>
@@ -174,8 +174,8 @@ Public Class TargetFileInfo
         getFullName = myFileInfo.FullName
     End Function
 
-    Public Function getExtention() As String
-        getExtention = myFileInfo.Extension
+    Public Function getExtension() As String
+        getExtension = myFileInfo.Extension
     End Function
 
     Public Function getSize() As Long
@@ -338,15 +338,15 @@ Public Class TargetFileInfo
             If My.Settings.ListOrderCaseInsensitive Then
                 If My.Settings.ListOrderAscending Then
                     ' ToUpper uses the current culture.
-                    result = getExtention.ToUpper.CompareTo(CType(obj, TargetFileInfo).getExtention.ToUpper)
+                    result = getExtension.ToUpper.CompareTo(CType(obj, TargetFileInfo).getExtension.ToUpper)
                 Else
-                    result = CType(obj, TargetFileInfo).getExtention.ToUpper.CompareTo(getExtention.ToUpper)
+                    result = CType(obj, TargetFileInfo).getExtension.ToUpper.CompareTo(getExtension.ToUpper)
                 End If
             Else
                 If My.Settings.ListOrderAscending Then
-                    result = getExtention.CompareTo(CType(obj, TargetFileInfo).getExtention)
+                    result = getExtension.CompareTo(CType(obj, TargetFileInfo).getExtension)
                 Else
-                    result = CType(obj, TargetFileInfo).getExtention.CompareTo(getExtention)
+                    result = CType(obj, TargetFileInfo).getExtension.CompareTo(getExtension)
                 End If
             End If
         ElseIf My.Settings.ListOrderSize Then

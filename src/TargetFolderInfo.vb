@@ -34,7 +34,7 @@ Public Class TargetFolderInfo
 		' フォルダー一覧の作成等に利用
 		Dim myShell As Shell32.Shell = Nothing
 		Dim myFolder As Shell32.Folder = Nothing
-		Dim mySfVlue As Shell32.FolderItem = Nothing
+		Dim myFolderItem As Shell32.FolderItem = Nothing
 
 		Try
 			' フォルダー情報の取得など
@@ -115,10 +115,10 @@ Public Class TargetFolderInfo
 
 								' フォルダーの追加情報の作成
 								If My.Settings.ListItemDimension = True Then
-									Dim strDate As String = Nothing
+									Dim strDetail As String = Nothing
 
 									Try
-										mySfVlue = myFolder.ParseName(tFile.getName())
+										myFolderItem = myFolder.ParseName(tFile.getName())
 
 										' A negative index means the dimension column has not been
 										' found yet. Columns 0-49 are probed for a value
@@ -127,23 +127,23 @@ Public Class TargetFolderInfo
 										If My.Settings.FolderInfoDimensionIndex < 0 Then
 											' 一覧で使用するフィールドのインデックス番号を調べる
 											For j As Integer = 0 To 49
-												strDate = myFolder.GetDetailsOf(mySfVlue, j)
+												strDetail = myFolder.GetDetailsOf(myFolderItem, j)
 
-												If String.IsNullOrEmpty(strDate) = False Then
-													If strDate.IndexOf(" x ") > 0 Then
+												If String.IsNullOrEmpty(strDetail) = False Then
+													If strDetail.IndexOf(" x ") > 0 Then
 														My.Settings.FolderInfoDimensionIndex = j
 														Exit For
 													End If
 												End If
 											Next
 										Else
-											strDate = myFolder.GetDetailsOf(mySfVlue, My.Settings.FolderInfoDimensionIndex)
+											strDetail = myFolder.GetDetailsOf(myFolderItem, My.Settings.FolderInfoDimensionIndex)
 										End If
 
-										If String.IsNullOrEmpty(strDate) = False Then
+										If String.IsNullOrEmpty(strDetail) = False Then
 											' A value like "1920 x 1080" splits into "1920", "x",
 											' "1080", so tokens 0 and 2 are the width and height.
-											Dim strToken() As String = strDate.Split(" "c)
+											Dim strToken() As String = strDetail.Split(" "c)
 											tFile.setDimension(strToken(0), strToken(2))
 										End If
 
@@ -396,8 +396,8 @@ Public Class TargetFolderInfo
 	End Sub
 
 	''' <summary>表示の制御情報を設定します。</summary>
-	Public Sub setTreeElements(ByVal treeEelments As String)
-		Me.myTreeElements = treeEelments
+	Public Sub setTreeElements(ByVal treeElements As String)
+		Me.myTreeElements = treeElements
 
 		' The child base turns a trailing branch into a continuation: "VB" becomes "VV" and "VT"
 		' becomes "VS". Replace changes every occurrence of the letter, so the base is expected to

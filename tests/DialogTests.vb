@@ -11,7 +11,7 @@ Public Class DialogTests
         Dim shown As String = Nothing
         ShowModal(New FormSetting(), Sub(dialog)
                                          shown = String.Join(",", dialog.TextBoxTab3MaxColumn.Text, dialog.TextBoxTab5HierarchyLimit.Text, dialog.CheckBoxTab1MD5.Checked,
-                                                             dialog.RadioButtonTab2Size.Checked, dialog.RadioButtonTab4HtnlOutput.Checked, dialog.ComboBoxTab4Style.Text)
+                                                             dialog.RadioButtonTab2Size.Checked, dialog.RadioButtonTab4HtmlOutput.Checked, dialog.ComboBoxTab4Style.Text)
                                          dialog.ButtonCancel.PerformClick()
                                      End Sub)
         Assert.Equal("100,3,True,True,True,Standard", shown)
