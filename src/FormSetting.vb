@@ -750,9 +750,8 @@ Public Class FormSetting
         If Me.RadioButtonTab2CreateDate.Checked Then
             Me.RadioButtonTab2AscendingOrder.Text = "古い順"
             Me.RadioButtonTab2DescendingOrder.Text = "新しい順"
-            Dim p1 As Point = Me.RadioButtonTab2AscendingOrder.Location
             ' Skipped when the buttons were already swapped by the other date key.
-            If p1.X < Me.RadioButtonTab2DescendingOrder.Location.X Then
+            If Me.RadioButtonTab2AscendingOrder.Location.X < Me.RadioButtonTab2DescendingOrder.Location.X Then
                 Dim p2 As Point = Me.RadioButtonTab2AscendingOrder.Location
                 Me.RadioButtonTab2AscendingOrder.Location = Me.RadioButtonTab2DescendingOrder.Location
                 Me.RadioButtonTab2DescendingOrder.Location = p2
@@ -789,8 +788,7 @@ Public Class FormSetting
         If Me.RadioButtonTab2UpdateDate.Checked Then
             Me.RadioButtonTab2AscendingOrder.Text = "古い順"
             Me.RadioButtonTab2DescendingOrder.Text = "新しい順"
-            Dim p1 As Point = Me.RadioButtonTab2AscendingOrder.Location
-            If p1.X < Me.RadioButtonTab2DescendingOrder.Location.X Then
+            If Me.RadioButtonTab2AscendingOrder.Location.X < Me.RadioButtonTab2DescendingOrder.Location.X Then
                 Dim p2 As Point = Me.RadioButtonTab2AscendingOrder.Location
                 Me.RadioButtonTab2AscendingOrder.Location = Me.RadioButtonTab2DescendingOrder.Location
                 Me.RadioButtonTab2DescendingOrder.Location = p2

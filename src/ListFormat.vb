@@ -93,7 +93,6 @@ Public Class ListFormat
         If (My.Settings.ListOutputHtml = True) Then
             Dim mtch As Match
             Dim exp As Regex
-            Dim cyc As Integer
 
 
             Dim setupFileName As String = My.Application.Info.DirectoryPath & HTML_BASEFILES_DIR & My.Settings.ListOutputHtmlStyle
@@ -101,7 +100,6 @@ Public Class ListFormat
             Dim setupFileReader As StreamReader = Nothing
 
 
-            cyc = -1
             exp = New Regex("charset=[^ ;"">]+", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
 
             Try
@@ -494,7 +492,6 @@ Public Class ListFormat
         Dim foldername As String
         Dim myListString As String
         Dim maxColumn As Integer
-        Dim byteColumns As Integer
         Dim htmlListString As String
         Dim padColumns As Integer
         Dim workItemInfo As String
@@ -680,14 +677,11 @@ Public Class ListFormat
         Dim myListString As String
         Dim maxColumn As Integer
         Dim currentlistString As String
-        Dim workString As String
-        Dim fileArea As Integer
         Dim htmlListString As String
 
         myListString = getTree(treeElements)
         maxColumn = My.Settings.ListFormatMaxColumn - 1 - enc.GetByteCount(myListString)
         currentlistString = ""
-        fileArea = 0
         lineBytes = 0
 
 
@@ -708,7 +702,6 @@ Public Class ListFormat
                 filenameOutPath = System.Net.WebUtility.HtmlEncode(filenameOutPath)
             End If
 
-            fileArea = fileArea + 1
             byteColumns = enc.GetByteCount(filename)
             ' A name that would reach maxColumn starts a new line. The flushed line keeps its
             ' trailing comma because TrimEnd removes only the space.
@@ -761,7 +754,6 @@ Public Class ListFormat
                         myStream.WriteLine(lineTerminator)
                     End If
                     currentlistString = ""
-                    fileArea = 0
                     lineBytes = 0
                 Else
                     If (My.Settings.ListOutputHtml = True) Then
@@ -774,7 +766,6 @@ Public Class ListFormat
                         currentlistString = filename
                     End If
                     currentlistString = currentlistString & ", "
-                    fileArea = 1
                     lineBytes = byteColumns + 2
                 End If
 
@@ -826,7 +817,7 @@ Public Class ListFormat
         Next
     End Sub
 
-    Public Function getOmitStyleNameField(ByVal files As Integer)
+    Public Function getOmitStyleNameField(ByVal files As Integer) As String
         Return "( " & files & " 個のファイル )"
     End Function
 
@@ -912,12 +903,12 @@ Public Class ListFormat
     ''' The result is 1 + 4 + 3 + 4 = 12 bytes, which is DIMENSION_COLUMNS. A side longer than 4
     ''' digits is shown as "----", and a missing side blanks the whole field.
     ''' </summary>
-    Public Function getDimensionField(ByVal width As String, ByVal height As String)
+    Public Function getDimensionField(ByVal width As String, ByVal height As String) As String
         Dim columnData As String
         Dim rowData As String
 
         If (String.IsNullOrEmpty(width) OrElse String.IsNullOrEmpty(height)) Then
-            Return New String(Char.Parse(" "), DIMENSION_COLUMNS)
+            Return New String(" "c, DIMENSION_COLUMNS)
         End If
         If (width.Length > 4) Then
             columnData = "----"

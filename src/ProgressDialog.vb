@@ -54,8 +54,6 @@ Public Class ProgressDialog
         ' whatever its percentage. Hashing has one step per file per enabled hash, so 200 files
         ' with MD5 and SHA-1 give 400 steps.
         If e.ProgressPercentage = 0 Then
-            Dim myFiles As Long = maxTargets
-
             Text = "ハッシュ値取得中"
             ProgressBar.Value = 0
             completedTargets = 0

@@ -86,8 +86,7 @@ Public Class TargetFileList
     End Function
 
     Public Sub putFileList(ByVal currentDate As String, ByVal outputFile As String)
-        Dim backupFlag As Boolean = False
-        Dim formatIndex() As String = Nothing
+        Dim deleteFile As Boolean = False
         Dim outputListFormat As ListFormat = Nothing
 
         targetFolderInfo.setTreeElements("")
@@ -108,12 +107,12 @@ Public Class TargetFileList
         Catch ex As Exception
             ' The partial output is deleted only after ListFormat is disposed, so the file is
             ' closed first. A SecurityException or UnauthorizedAccessException keeps the file.
-            backupFlag = True
+            deleteFile = True
             Throw
         Finally
             If Not outputListFormat Is Nothing Then
                 outputListFormat.Dispose()
-                If backupFlag Then
+                If deleteFile Then
                     File.Delete(outputFile)
                 End If
             End If

@@ -555,7 +555,7 @@ Public Class TargetFolderInfo
 			ElseIf My.Settings.ListFormatStyle4 = False Then
 				Dim styleNameStr As String
 
-				styleNameStr = CStr(listFormatObj.getOmitStyleNameField(CInt(Me.filesOnlyMyFolder)))
+				styleNameStr = listFormatObj.getOmitStyleNameField(CInt(Me.filesOnlyMyFolder))
 				listStr = listFormatObj.getSizeField(Me.totalFileSizeOnlyMyFolder)
 
 				listFormatObj.putListInfo(Me.mySubTreeBaseElements & "T", False, styleNameStr, listStr)
