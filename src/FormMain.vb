@@ -75,7 +75,7 @@ Public Class FormMain
         enableFileFilter = My.Settings.EnableFileFilter
         ' Index 0 is the empty entry, meaning no date filter. Indexes 1 and 2 match the Select
         ' Case in ButtonProc_Click.
-        ComboBoxFileFilterDateType.SelectedIndex = 0
+        ComboBoxFileFilterDateType.SelectedIndex = FILE_FILTER_DATE_NONE
         DateTimePickerStartDate.Value = DateTime.Now
         DateTimePickerEndDate.Value = DateTime.Now
 
@@ -231,7 +231,7 @@ Public Class FormMain
     End Sub
 
     Private Sub ComboBoxFileFilter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFileFilterDateType.SelectedIndexChanged
-        If ComboBoxFileFilterDateType.SelectedIndex = 0 Then
+        If ComboBoxFileFilterDateType.SelectedIndex = FILE_FILTER_DATE_NONE Then
             Me.DateTimePickerStartDate.Enabled = False
             Me.DateTimePickerEndDate.Enabled = False
         Else
@@ -309,9 +309,9 @@ Public Class FormMain
             End If
             ' The range is valid unless the end is a whole day or more before the start. Days
             ' drops the time part of the difference.
-            If (Not ComboBoxFileFilterDateType.SelectedIndex = 0) AndAlso ((DateTimePickerEndDate.Value - DateTimePickerStartDate.Value).Days >= 0) Then
+            If (Not ComboBoxFileFilterDateType.SelectedIndex = FILE_FILTER_DATE_NONE) AndAlso ((DateTimePickerEndDate.Value - DateTimePickerStartDate.Value).Days >= 0) Then
                 'OK
-            ElseIf (Not ComboBoxFileFilterDateType.SelectedIndex = 0) Then
+            ElseIf (Not ComboBoxFileFilterDateType.SelectedIndex = FILE_FILTER_DATE_NONE) Then
                 DateTimePickerStartDate.Focus()
                 MessageBox.Show("「ファイルフィルタ」に有効な期間を指定してください。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
@@ -333,9 +333,9 @@ Public Class FormMain
             If My.Settings.EnableFileFilter Then
                 Dim dateType As FileFilterDateType
                 Select Case Me.ComboBoxFileFilterDateType.SelectedIndex
-                    Case 1
+                    Case FILE_FILTER_DATE_CREATE
                         dateType = FileFilterDateType.CREATE
-                    Case 2
+                    Case FILE_FILTER_DATE_UPDATE
                         dateType = FileFilterDateType.UPDATE
                     Case Else
                         dateType = FileFilterDateType.NONE

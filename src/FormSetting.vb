@@ -174,13 +174,13 @@ Public Class FormSetting
         Me.CheckBoxTab5EnableFileFilter.Checked = My.Settings.EnableFileFilter
         Dim shortcutPath As String
         ' The box shows whether the shortcut actually exists in the user's Send To folder.
-        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル名コピー (WinTree.NET).lnk")
+        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), FormMain.SENDTO_DESCRIPTION_NAMECOPY & ".lnk")
         If System.IO.File.Exists(shortcutPath) Then
             Me.CheckBoxTab5EnableFileNameCopy.Checked = True
         Else
             Me.CheckBoxTab5EnableFileNameCopy.Checked = False
         End If
-        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル一覧 (WinTree.NET).lnk")
+        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), FormMain.SENDTO_DESCRIPTION_FILELIST & ".lnk")
         If System.IO.File.Exists(shortcutPath) Then
             Me.CheckBoxTab5EnableSendTo.Checked = True
         Else
@@ -281,13 +281,13 @@ Public Class FormSetting
         Me.CheckBoxTab5LastLocation.Checked = True
         Me.CheckBoxTab5EnableFileFilter.Checked = False
         Dim shortcutPath As String
-        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル名コピー (WinTree.NET).lnk")
+        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), FormMain.SENDTO_DESCRIPTION_NAMECOPY & ".lnk")
         If System.IO.File.Exists(shortcutPath) Then
             Me.CheckBoxTab5EnableFileNameCopy.Checked = True
         Else
             Me.CheckBoxTab5EnableFileNameCopy.Checked = False
         End If
-        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル一覧 (WinTree.NET).lnk")
+        shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), FormMain.SENDTO_DESCRIPTION_FILELIST & ".lnk")
         If System.IO.File.Exists(shortcutPath) Then
             Me.CheckBoxTab5EnableSendTo.Checked = True
         Else
@@ -389,7 +389,7 @@ Public Class FormSetting
             End If
         End If
         ' Starts from the header width: 10 full-width characters, 20 bytes.
-        Dim byteCount As Integer = fileEncoding.GetByteCount("ファイル／フォルダ名")
+        Dim byteCount As Integer = fileEncoding.GetByteCount(ListFormat.TARGETNAME_TITLE)
         If Me.RadioButtonTab3Style1.Checked Then
             If Me.CheckBoxTab1Size.Checked Then
                 If Me.RadioButtonTab3DisplayNormalSize.Checked Then
@@ -397,43 +397,43 @@ Public Class FormSetting
                     ' 1 + 9 + Floor(8 / 3) = 12. The column is never narrower than " < Folder >"
                     ' (11 bytes), so 8 digits (1 + 8 + 2 = 11) give 11.
                     Dim strLength As Integer = CInt(1 + fileSizeColumn + System.Math.Floor(CDbl(fileSizeColumn - 1) / 3))
-                    If strLength > fileEncoding.GetByteCount(" < Folder >") Then
+                    If strLength > fileEncoding.GetByteCount(ListFormat.FOLDER_SIZE_STRING) Then
                         byteCount += strLength
                     Else
-                        byteCount += fileEncoding.GetByteCount(" < Folder >")
+                        byteCount += fileEncoding.GetByteCount(ListFormat.FOLDER_SIZE_STRING)
                     End If
                 Else
-                    byteCount += fileEncoding.GetByteCount(" < Folder >")
+                    byteCount += fileEncoding.GetByteCount(ListFormat.FOLDER_SIZE_STRING)
                 End If
             End If
             ' Fixed byte widths of the optional columns, added only when ticked. With the
             ' defaults: 20 + 12 + 11 + 9 = 52, within the default limit of 78.
-            If Me.CheckBoxTab1Attribute.Checked Then byteCount += 5
-            If Me.CheckBoxTab1CreateDate.Checked Then byteCount += 11
-            If Me.CheckBoxTab1CreateTime.Checked Then byteCount += 9
-            If Me.CheckBoxTab1UpdateDate.Checked Then byteCount += 11
-            If Me.CheckBoxTab1UpdateTime.Checked Then byteCount += 9
-            If Me.CheckBoxTab1Dimension.Checked Then byteCount += 12
-            If Me.CheckBoxTab1FileVersion.Checked Then byteCount += 17
-            If Me.CheckBoxTab1MD5.Checked Then byteCount += 33
-            If Me.CheckBoxTab1SHA1.Checked Then byteCount += 41
-            If Me.CheckBoxTab1SHA256.Checked Then byteCount += 65
+            If Me.CheckBoxTab1Attribute.Checked Then byteCount += ListFormat.ATTRIBUTE_COLUMNS
+            If Me.CheckBoxTab1CreateDate.Checked Then byteCount += ListFormat.DATE_COLUMNS
+            If Me.CheckBoxTab1CreateTime.Checked Then byteCount += ListFormat.TIME_COLUMNS
+            If Me.CheckBoxTab1UpdateDate.Checked Then byteCount += ListFormat.DATE_COLUMNS
+            If Me.CheckBoxTab1UpdateTime.Checked Then byteCount += ListFormat.TIME_COLUMNS
+            If Me.CheckBoxTab1Dimension.Checked Then byteCount += ListFormat.DIMENSION_COLUMNS
+            If Me.CheckBoxTab1FileVersion.Checked Then byteCount += ListFormat.FILE_VERSION_COLUMNS
+            If Me.CheckBoxTab1MD5.Checked Then byteCount += ListFormat.MD5_HASH_COLUMNS
+            If Me.CheckBoxTab1SHA1.Checked Then byteCount += ListFormat.SHA1_HASH_COLUMNS
+            If Me.CheckBoxTab1SHA256.Checked Then byteCount += ListFormat.SHA256_HASH_COLUMNS
         Else
             ' The abbreviated styles always reserve a size column plus 11 and 9 bytes, whatever
             ' the column boxes say.
             If Me.RadioButtonTab3DisplayNormalSize.Checked Then
                 ' No Floor here, and CInt rounds: 9 digits give CInt(1 + 9 + 2.67) = 13.
                 Dim strLength As Integer = CInt(1 + fileSizeColumn + (fileSizeColumn - 1) / 3)
-                If strLength > fileEncoding.GetByteCount(" < Folder >") Then
+                If strLength > fileEncoding.GetByteCount(ListFormat.FOLDER_SIZE_STRING) Then
                     byteCount += strLength
                 Else
-                    byteCount += fileEncoding.GetByteCount(" < Folder >")
+                    byteCount += fileEncoding.GetByteCount(ListFormat.FOLDER_SIZE_STRING)
                 End If
             Else
-                byteCount += fileEncoding.GetByteCount(" < Folder >")
+                byteCount += fileEncoding.GetByteCount(ListFormat.FOLDER_SIZE_STRING)
             End If
-            byteCount += 11
-            byteCount += 9
+            byteCount += ListFormat.DATE_COLUMNS
+            byteCount += ListFormat.TIME_COLUMNS
         End If
         ' The message reports the minimum width needed, e.g. 52 for the defaults.
         If maxColumn < byteCount Then
@@ -544,7 +544,7 @@ Public Class FormSetting
             ' Created only when ticked and missing, deleted only when unticked and present; an
             ' existing shortcut is never rewritten. Any exception is swallowed and saving
             ' continues. The next opening reads the real state back from disk.
-            shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル名コピー (WinTree.NET).lnk")
+            shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), FormMain.SENDTO_DESCRIPTION_NAMECOPY & ".lnk")
             Dim shortcutExists As Boolean = System.IO.File.Exists(shortcutPath)
             If Me.CheckBoxTab5EnableFileNameCopy.Checked AndAlso Not shortcutExists Then
                 ' シェルオブジェクトを作り、IWshShellインターフェースを得る
@@ -563,7 +563,7 @@ Public Class FormSetting
                 ' WshShortcut window style 1 is a normal window.
                 link.WindowStyle = 1
                 'コメントを設定
-                link.Description = "ファイル名コピー (WinTree.NET)"
+                link.Description = FormMain.SENDTO_DESCRIPTION_NAMECOPY
                 'アイコンを指定
                 link.IconLocation = Application.ExecutablePath & ",0"
                 'ショートカットを作成
@@ -592,7 +592,7 @@ Public Class FormSetting
             End If
         End Try
         Try
-            shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), "ファイル一覧 (WinTree.NET).lnk")
+            shortcutPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.SendTo), FormMain.SENDTO_DESCRIPTION_FILELIST & ".lnk")
             Dim shortcutExists As Boolean = System.IO.File.Exists(shortcutPath)
             If Me.CheckBoxTab5EnableSendTo.Checked AndAlso Not shortcutExists Then
                 ' シェルオブジェクトを作り、IWshShellインターフェースを得る
@@ -605,7 +605,7 @@ Public Class FormSetting
                 link.TargetPath = Application.ExecutablePath
                 link.WindowStyle = 1
                 'コメントを設定
-                link.Description = "ファイル一覧 (WinTree.NET)"
+                link.Description = FormMain.SENDTO_DESCRIPTION_FILELIST
                 'アイコンを指定
                 link.IconLocation = Application.ExecutablePath & ",0"
                 'ショートカットを作成

@@ -268,7 +268,7 @@ Public Class ListFormat
 
             If (My.Settings.ListItemMD5 = True) Then
                 If (My.Settings.ListOutputCsv = True) Then
-                    title = title & ",MD5"
+                    title = title & "," & MD5_HASH_TITLE
                 Else
                     Dim padLeng As Integer = MD5_HASH_COLUMNS - enc.GetByteCount(MD5_HASH_TITLE) - 1
                     title = title & " " & MD5_HASH_TITLE.PadRight(MD5_HASH_TITLE.Length + padLeng)
@@ -279,7 +279,7 @@ Public Class ListFormat
 
             If (My.Settings.ListItemSHA1 = True) Then
                 If (My.Settings.ListOutputCsv = True) Then
-                    title = title & ",SHA1"
+                    title = title & "," & SHA1_HASH_TITLE
                 Else
                     Dim padLeng As Integer = SHA1_HASH_COLUMNS - enc.GetByteCount(SHA1_HASH_TITLE) - 1
                     title = title & " " & SHA1_HASH_TITLE.PadRight(SHA1_HASH_TITLE.Length + padLeng)
@@ -290,7 +290,7 @@ Public Class ListFormat
 
             If (My.Settings.ListItemSHA256 = True) Then
                 If (My.Settings.ListOutputCsv = True) Then
-                    title = title & ",SHA256"
+                    title = title & "," & SHA256_HASH_TITLE
                 Else
                     Dim padLeng As Integer = SHA256_HASH_COLUMNS - enc.GetByteCount(SHA256_HASH_TITLE) - 1
                     title = title & " " & SHA256_HASH_TITLE.PadRight(SHA256_HASH_TITLE.Length + padLeng)
@@ -535,11 +535,11 @@ Public Class ListFormat
 
             ' Continuation lines reuse the tree with its last mark changed. A branch becomes a
             ' vertical line because more siblings follow; any other mark becomes a space.
-            If (treeElements.Substring(treeElements.Length - 1) = "B") Then
+            If (treeElements.Substring(treeElements.Length - 1) = TREE_BRANCH) Then
                 ' 次行で枝表示を抑止する場合は、縦線／空白行をキャンセルする
-                elements = getTree(treeElements.Substring(0, treeElements.Length - 1) & "V")
+                elements = getTree(treeElements.Substring(0, treeElements.Length - 1) & TREE_VERTICAL)
             Else
-                elements = getTree(treeElements.Substring(0, treeElements.Length - 1) & "S")
+                elements = getTree(treeElements.Substring(0, treeElements.Length - 1) & TREE_SPACE)
             End If
 
             If (My.Settings.ListOutputHtml = True) Then
@@ -1007,11 +1007,11 @@ Public Class ListFormat
         For level As Integer = 0 To treeElements.Length - 1
             Dim treeMark As String = treeElements.Substring(level, 1)
 
-            If (treeMark = "V") Then
+            If (treeMark = TREE_VERTICAL) Then
                 getTree = getTree & elementVertical
-            ElseIf (treeMark = "B") Then
+            ElseIf (treeMark = TREE_BRANCH) Then
                 getTree = getTree & elementBranch
-            ElseIf (treeMark = "T") Then
+            ElseIf (treeMark = TREE_TIP) Then
                 getTree = getTree & elementTip
             Else
                 getTree = getTree & elementSpace

@@ -402,10 +402,10 @@ Public Class TargetFolderInfo
 		' The child base turns a trailing branch into a continuation: "VB" becomes "VV" and "VT"
 		' becomes "VS". Replace changes every occurrence of the letter, so the base is expected to
 		' contain only V and S.
-		If myTreeElements.EndsWith("B") = True Then
-			Me.mySubTreeBaseElements = myTreeElements.Replace("B", "V")
-		ElseIf myTreeElements.EndsWith("T") = True Then
-			Me.mySubTreeBaseElements = myTreeElements.Replace("T", "S")
+		If myTreeElements.EndsWith(ListFormat.TREE_BRANCH) = True Then
+			Me.mySubTreeBaseElements = myTreeElements.Replace(ListFormat.TREE_BRANCH, ListFormat.TREE_VERTICAL)
+		ElseIf myTreeElements.EndsWith(ListFormat.TREE_TIP) = True Then
+			Me.mySubTreeBaseElements = myTreeElements.Replace(ListFormat.TREE_TIP, ListFormat.TREE_SPACE)
 		Else
 			Me.mySubTreeBaseElements = myTreeElements
 		End If
@@ -413,7 +413,7 @@ Public Class TargetFolderInfo
 		Dim i As Integer
 
 		If Not Me.subfolderInfoList Is Nothing Then
-			myElements = mySubTreeBaseElements & "B"
+			myElements = mySubTreeBaseElements & ListFormat.TREE_BRANCH
 			' After this loop, i equals Length-1, which is 0 for a single element, so the line
 			' after the loop addresses the last item.
 			For i = 0 To Me.subfolderInfoList.Length - 2
@@ -421,18 +421,18 @@ Public Class TargetFolderInfo
 			Next
 			' The last subfolder is drawn as a terminator only when no files follow it.
 			If Me.fileInfoList Is Nothing Then
-				myElements = mySubTreeBaseElements & "T"
+				myElements = mySubTreeBaseElements & ListFormat.TREE_TIP
 			End If
 			Me.subfolderInfoList(i).setTreeElements(myElements)
 		End If
 
 		If Not Me.fileInfoList Is Nothing Then
-			myElements = mySubTreeBaseElements & "B"
+			myElements = mySubTreeBaseElements & ListFormat.TREE_BRANCH
 			For i = 0 To Me.fileInfoList.Length - 2
 				Me.fileInfoList(i).setTreeElements(myElements)
 			Next
 
-			myElements = mySubTreeBaseElements & "T"
+			myElements = mySubTreeBaseElements & ListFormat.TREE_TIP
 			fileInfoList(i).setTreeElements(myElements)
 		End If
 	End Sub
@@ -529,7 +529,7 @@ Public Class TargetFolderInfo
 		Dim subTreeElements As String = mySubTreeBaseElements
 		' The margin line carries a vertical bar only when children follow.
 		If Not Me.subfolderInfoList Is Nothing OrElse Not Me.fileInfoList Is Nothing Then
-			subTreeElements &= "V"
+			subTreeElements &= ListFormat.TREE_VERTICAL
 		End If
 		listFormatObj.putMerginLine(subTreeElements)
 
@@ -542,7 +542,7 @@ Public Class TargetFolderInfo
 			' Style 1 lists every file. Other styles except 4 print one summary line with the
 			' count and size of the direct files only.
 			If My.Settings.ListFormatStyle1 = True Then
-				subTreeElements = Me.mySubTreeBaseElements & "V"
+				subTreeElements = Me.mySubTreeBaseElements & ListFormat.TREE_VERTICAL
 				' fileInfoList is only assigned when at least one file exists, so the last-element
 				' access below always has an element.
 				For i = 0 To Me.fileInfoList.Length - 2
@@ -558,7 +558,7 @@ Public Class TargetFolderInfo
 				styleNameStr = listFormatObj.getOmitStyleNameField(CInt(Me.filesOnlyMyFolder))
 				listStr = listFormatObj.getSizeField(Me.totalFileSizeOnlyMyFolder)
 
-				listFormatObj.putListInfo(Me.mySubTreeBaseElements & "T", False, styleNameStr, listStr)
+				listFormatObj.putListInfo(Me.mySubTreeBaseElements & ListFormat.TREE_TIP, False, styleNameStr, listStr)
 
 				If My.Settings.ListFormatStyle2 = True Then
 					Dim fileNameList As New System.Collections.Generic.List(Of String)
@@ -567,7 +567,7 @@ Public Class TargetFolderInfo
 						fileNameList.Add(Me.fileInfoList(i).getFullName())
 					Next
 
-					listFormatObj.putStyle2ListInfo(Me.mySubTreeBaseElements & "S", fileNameList.ToArray())
+					listFormatObj.putStyle2ListInfo(Me.mySubTreeBaseElements & ListFormat.TREE_SPACE, fileNameList.ToArray())
 				End If
 
 				listFormatObj.putMerginLine(Me.mySubTreeBaseElements)
