@@ -112,27 +112,27 @@ Public Class FormMain
 
         Dim delete_dir_list As New List(Of String)
         If System.IO.Directory.Exists(base_folder) Then
-            Dim pnd_dir_list() As String = System.IO.Directory.GetDirectories(base_folder)
-            For i As Integer = 0 To pnd_dir_list.Length - 1
+            Dim app_dir_list() As String = System.IO.Directory.GetDirectories(base_folder)
+            For i As Integer = 0 To app_dir_list.Length - 1
 
-                If pnd_dir_list(i) = current_folder Then Continue For
+                If app_dir_list(i) = current_folder Then Continue For
 
-                Dim cfg_dir_list() As String = System.IO.Directory.GetDirectories(pnd_dir_list(i))
+                Dim ver_dir_list() As String = System.IO.Directory.GetDirectories(app_dir_list(i))
 
                 Dim j As Integer
-                For j = 0 To cfg_dir_list.Length - 1
-                    Dim ver_text As String = System.IO.Path.GetFileName(cfg_dir_list(j))
+                For j = 0 To ver_dir_list.Length - 1
+                    Dim ver_text As String = System.IO.Path.GetFileName(ver_dir_list(j))
                     '現在より新しいバージョンなのか？
                     If ver_text >= current_ver Then Exit For
                     If ver_text > prev_latest_ver AndAlso ver_text < current_ver Then
-                        prev_folder = cfg_dir_list(j)
+                        prev_folder = ver_dir_list(j)
                         prev_latest_ver = ver_text
                     End If
                 Next
                 ' The loop only ran to the end when every version folder under this parent is
                 ' older than the current one, so that parent is queued for deletion.
-                If j = cfg_dir_list.Length Then
-                    delete_dir_list.Add(pnd_dir_list(i))
+                If j = ver_dir_list.Length Then
+                    delete_dir_list.Add(app_dir_list(i))
                 End If
             Next
         End If
@@ -399,7 +399,7 @@ Public Class FormMain
 
 
         Dim dr2 As DialogResult
-        Dim defList As String
+        Dim outputListFile As String
         Try
             ' The save dialog is shown again while the user chooses Retry after a write error.
             ' Cancelling the dialog exits, and the Finally still disposes the list.
@@ -434,7 +434,7 @@ Public Class FormMain
                 SaveFileDialog1.CheckPathExists = True
                 SaveFileDialog1.RestoreDirectory = True
                 If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-                    defList = SaveFileDialog1.FileName
+                    outputListFile = SaveFileDialog1.FileName
                 Else
                     Exit Sub
                 End If
@@ -442,9 +442,9 @@ Public Class FormMain
 
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                 Try
-                    targetFiles.putFileList(currentDate, defList)
+                    targetFiles.putFileList(currentDate, outputListFile)
                     If My.Settings.OpenResult Then
-                        System.Diagnostics.Process.Start(defList)
+                        System.Diagnostics.Process.Start(outputListFile)
                     Else
                         System.Media.SystemSounds.Asterisk.Play()
                     End If
