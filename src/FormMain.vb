@@ -181,7 +181,7 @@ Public Class FormMain
         End If
     End Sub
 
-    Private Sub ButtonReffer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRefer.Click
+    Private Sub ButtonRefer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRefer.Click
 
         If (Not String.IsNullOrEmpty(TextBoxTargetFolder.Text)) AndAlso (Not File.Exists(TextBoxTargetFolder.Text)) AndAlso Directory.Exists(TextBoxTargetFolder.Text) Then
             FolderBrowserDialog1.RootFolder = System.Environment.SpecialFolder.MyComputer

@@ -847,7 +847,7 @@ Public Class FormSetting
     ''' <summary>
     ''' Greys the style combo and disables the HTML group unless HTML output is chosen.
     ''' </summary>
-    Private Sub RadioButtonTab4HtnlOutput_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonTab4HtmlOutput.CheckedChanged
+    Private Sub RadioButtonTab4HtmlOutput_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonTab4HtmlOutput.CheckedChanged
         If Me.RadioButtonTab4HtmlOutput.Checked Then
             Me.ComboBoxTab4Style.ForeColor = Me.defaultComboBoxTab4Color
         Else
